@@ -36,10 +36,10 @@ Partial Public Class Form1
     ''' Preferences are saved on deactivate, closing and closed, so settings persist even if one of
     ''' these events is skipped.
     ''' </summary>
-    Private Sub Form1_Deactivate(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Form1_Deactivate(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Deactivate
         Me.guardarPreferencias()
     End Sub
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         Try
             Me.guardarPreferencias()
             ' Worker threads are stopped before the external converter processes are killed.
@@ -262,14 +262,17 @@ Partial Public Class Form1
 
         End Try
     End Sub
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         guardarPreferencias()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Each failing step is skipped so the rest of the start-up still runs. loadDefaults must
         ' come first so the language texts exist when lerRegistryDefs sets labels.
         On Error Resume Next
+        startupfolder = Application.StartupPath
+        ' Not a Handles clause: the designer checks RadioButton1 before any language text is loaded.
+        AddHandler RadioButton1.CheckedChanged, AddressOf RadioButton1_CheckedChanged
         '  carrega defs
         loadDefaults()
         '  le registry keys
@@ -295,7 +298,7 @@ corrigeDAR:
         getDAR = 0
 
     End Function
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error Resume Next
         Dim extensoes As String = ("Video (MKV)|*.MKV")
         Dim firstFile As String = ""

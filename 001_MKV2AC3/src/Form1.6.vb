@@ -390,7 +390,7 @@ errtemp:
         Err.Raise(Err.Number, , "You must pass a resizable array to this function")
     End Sub
 
-    Private Sub temporarios_CheckedChanged(sender As Object, e As System.EventArgs)
+    Private Sub temporarios_CheckedChanged(sender As Object, e As System.EventArgs) Handles temporarios.CheckedChanged
         On Error Resume Next
         If temporarios.Checked = True Then
             manterTemporarios = True

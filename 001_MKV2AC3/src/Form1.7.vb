@@ -340,7 +340,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub normTracker_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub normTracker_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles normTracker.Scroll
         Select Case normTracker.Value
             Case 1
                 Label42.Text = lang.langArr(23)
@@ -351,7 +351,7 @@ Partial Public Class Form1
         End Select
     End Sub
 
-    Private Sub AC3Gain_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AC3Gain_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AC3Gain.CheckedChanged
         ' While RadioButton2 is checked the tracker is hidden and its enabled state is left alone.
         ' RadioButton1_CheckedChanged brings it back in line with AC3Gain.
         If Not RadioButton2.Checked Then
@@ -373,7 +373,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim ret As Boolean
         ret = True
         FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
@@ -420,7 +420,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
         On Error Resume Next
         Dim lastIndex As Integer
         Dim x As Integer
@@ -441,7 +441,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         On Error Resume Next
         Dim openFileDialog2 As New OpenFileDialog()
         Dim strings As String = ""
@@ -473,7 +473,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         If RadioButton2.Checked Then
             GroupBox4.Enabled = True
             normTracker.Visible = False
@@ -481,7 +481,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TreeView1_AfterCheck(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TreeView1_AfterCheck(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterCheck
         On Error Resume Next
         Dim xxx As Integer
         ' A track node sits two levels below its file node: file, then a group named "Audio" or
@@ -606,7 +606,7 @@ Partial Public Class Form1
         Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub TreeView1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub TreeView1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TreeView1.DragEnter
         Dim FileExtension As String = ""
         Dim i As Integer = 0
         ' GetValue throws once i passes the last dropped file, which ends the loop, so at most
@@ -624,7 +624,7 @@ Partial Public Class Form1
         Next
     End Sub
 
-    Private Sub TreeView1_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub TreeView1_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TreeView1.DragDrop
 
         Dim file As String = ""
         Dim FileExtension As String = ""

@@ -240,7 +240,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' The message box is modal, so this sub returns only after the user presses OK.
     ''' </summary>
-    Private Sub donate_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub donate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles donate.Click
         Dim mStr As String
         mStr = "This is a portuguese software, simple but very intuitive" + vbCrLf + vbCrLf
         mStr = mStr + "You all know the Budget Problem and Debt Problem of Portugal" + vbCrLf + vbCrLf
@@ -256,53 +256,53 @@ Partial Public Class Form1
     ''' letters for English, German, Portuguese, Dutch and Slovak, two for the others), so use them
     ''' exactly as written.
     ''' </summary>
-    Private Sub english_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub english_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles english.Click
         language = "ENG"
         loadLangFile()
     End Sub
 
-    Private Sub german_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub german_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles german.Click
         language = "GER"
         loadLangFile()
     End Sub
 
-    Private Sub portuguese_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub portuguese_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles portuguese.Click
         language = "POR"
         loadLangFile()
     End Sub
 
 
-    Private Sub dutch_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dutch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dutch.Click
         language = "NLD"
         loadLangFile()
     End Sub
 
 
-    Private Sub polish_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub polish_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles polish.Click
         language = "PL"
         loadLangFile()
     End Sub
 
 
-    Private Sub slovak_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub slovak_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles slovak.Click
         language = "SLO"
         loadLangFile()
     End Sub
 
 
-    Private Sub italian_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub italian_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles italian.Click
         language = "IT"
         loadLangFile()
     End Sub
 
 
-    Private Sub french_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub french_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles french.Click
         language = "FR"
         loadLangFile()
     End Sub
 
 
-    Private Sub spanish_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub spanish_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles spanish.Click
         language = "SP"
         loadLangFile()
     End Sub

@@ -410,12 +410,13 @@ namespace TorsaVel
         void OnDlgMessageBox([In()] [MarshalAs(UnmanagedType.Interface)] EllemexDlgMessageBox pDlgMessageBox, [In()] [Out()] ref ELLEMEX_RESPONSE Response);
         
         /// <summary>
-        /// pbstrNewTempDir is out only, so the handler must always assign it. The space amounts
+        /// pbstrNewTempDir comes in and goes back, so a handler that leaves it keeps the engine's
+        /// folder. The space amounts
         /// come as IInt64 objects rather than plain numbers.
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(22)]
-        void OnTempSpace([In()] [MarshalAs(UnmanagedType.BStr)] string bstrCurrentDir, [In()] [MarshalAs(UnmanagedType.Interface)] IInt64 pi64FreeSpace, [In()] [MarshalAs(UnmanagedType.Interface)] IInt64 pi64SpaceNeeded, [MarshalAs(UnmanagedType.BStr)] out string pbstrNewTempDir);
+        void OnTempSpace([In()] [MarshalAs(UnmanagedType.BStr)] string bstrCurrentDir, [In()] [MarshalAs(UnmanagedType.Interface)] IInt64 pi64FreeSpace, [In()] [MarshalAs(UnmanagedType.Interface)] IInt64 pi64SpaceNeeded, [In()] [Out()] [MarshalAs(UnmanagedType.BStr)] ref string pbstrNewTempDir);
 
         /// <summary>
         /// id links this move to the OnRoboMoveCDDone call that ends it.

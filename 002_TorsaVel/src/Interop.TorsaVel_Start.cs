@@ -95,13 +95,13 @@ namespace TorsaVel {
         }
         
         /// <summary>
-        /// Exposed as an indexer only because the native getter takes an argument; the ref content
-        /// object is both sent and filled by the call, and the returned ELLEMEX_ENTRY_ERROR reports
+        /// Exposed as an indexer only because the native getter takes an argument; the content
+        /// object is sent to the call, and the returned ELLEMEX_ENTRY_ERROR reports
         /// the outcome instead of an exception.
         /// </summary>
         [IndexerName("Content")]
         [DispIdAttribute(3)]
-        ELLEMEX_ENTRY_ERROR this[[InAttribute()] [OutAttribute()] [MarshalAsAttribute(UnmanagedType.Interface)] ref EllemexFileContent pContent] {
+        ELLEMEX_ENTRY_ERROR this[[InAttribute()] [OutAttribute()] [MarshalAsAttribute(UnmanagedType.Interface)] EllemexFileContent pContent] {
             [DispIdAttribute(3)]
             [MethodImplAttribute(MethodImplOptions.InternalCall)]
             get;

@@ -1,0 +1,47 @@
+' Shared steps of the tests: the real Form1 shown as ModMain shows it, with the message boxes it
+' raises answered and recorded.
+Module UI
+
+    Public Function NewMain() As Form1
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Freeware\MKV2AC3", False)
+        Return Shown()
+    End Function
+
+    ''' <summary>A Form1 on the settings already stored, as the next start of the program sees them.</summary>
+    Public Function Shown() As Form1
+        Dim f As New Form1
+        f.Show()
+        Pump()
+        Return f
+    End Function
+
+    Public Sub Pump(Optional ByVal ms As Integer = 50)
+        Dim t As Date = Date.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop While Date.Now < t
+    End Sub
+
+    ''' <summary>Runs action; each message box it opens is answered and its text kept.</summary>
+    Public Function Answering(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If f.GetType().Name = "MessageBoxForm" Then
+                                           texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                           f.DialogResult = answer
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Stop()
+        End Try
+        Return texts
+    End Function
+
+End Module
