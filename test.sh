@@ -4,7 +4,7 @@ set -e -o pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all ComSpec="$PWD/stubs/cmd" LANG=C.UTF-8
 for p in 001_MKV2AC3/tests/MKV2AC3.Tests.vbproj 002_TorsaVel/tests/TorsaVel.Tests.csproj \
-         examples/TorsaVelEvents/TorsaVelEvents.csproj; do
+         examples/TorsaVelEvents/TorsaVelEvents.csproj examples/Dialogs/Dialogs.vbproj; do
   dotnet build "$p" -c Release -nologo -v:q
 done
 runner=001_MKV2AC3/tests/bin/Release/net48/xunit.console.exe

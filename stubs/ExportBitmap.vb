@@ -1,6 +1,4 @@
 ' Stand-in for the ExportBitmap library (ExportBitmap.AviBase.GetBitmap, FormatBitmap), which reads AVI frames through Windows' avifil32: decodes the frame with Debian's ffmpeg.
-Imports System.Drawing
-Imports System.IO
 
 Namespace Global.ExportBitmap
     Public Class AviBase
@@ -12,7 +10,7 @@ Namespace Global.ExportBitmap
             p.StartInfo.CreateNoWindow = True
             p.StartInfo.RedirectStandardOutput = True
             p.Start()
-            Dim ms As New MemoryStream
+            Dim ms As New IO.MemoryStream
             p.StandardOutput.BaseStream.CopyTo(ms)
             p.WaitForExit()
             p.Close()

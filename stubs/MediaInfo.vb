@@ -1,6 +1,4 @@
 ' Stand-in for MediaInfo.DLL's VB wrapper (MediaInfo, StreamKind, InfoKind): hands on to Debian's libmediainfo (libmediainfo.so.0), passing its wchar_t strings as UTF-32.
-Imports System.Runtime.InteropServices
-Imports System.Text
 
 Public Enum StreamKind
     General
@@ -28,7 +26,7 @@ Public Class MediaInfo
     Private Handle As IntPtr
 
     Private Shared Function W(ByVal s As String) As Byte()
-        Return Encoding.UTF32.GetBytes(s & ChrW(0))
+        Return Text.Encoding.UTF32.GetBytes(s & ChrW(0))
     End Function
 
     Public Sub New()
@@ -52,11 +50,11 @@ Public Class MediaInfo
     Public Function Get_(ByVal StreamKind As StreamKind, ByVal StreamNumber As Integer, ByVal Parameter As String, ByVal KindOfInfo As InfoKind, ByVal KindOfSearch As InfoKind) As String
         Dim p As IntPtr = MediaInfo_Get(Handle, StreamKind, New IntPtr(StreamNumber), W(Parameter), KindOfInfo, KindOfSearch)
         Dim n As Integer = 0
-        While Marshal.ReadInt32(p, n * 4) <> 0
+        While Runtime.InteropServices.Marshal.ReadInt32(p, n * 4) <> 0
             n += 1
         End While
         Dim b(n * 4 - 1) As Byte
-        Marshal.Copy(p, b, 0, b.Length)
-        Return Encoding.UTF32.GetString(b)
+        Runtime.InteropServices.Marshal.Copy(p, b, 0, b.Length)
+        Return Text.Encoding.UTF32.GetString(b)
     End Function
 End Class

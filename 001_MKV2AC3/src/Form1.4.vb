@@ -160,7 +160,7 @@ Partial Public Class Form1
         Dim result As String = ""
 
         processo.programa = Chr(34) + startupfolder + "avi2wav\faad.exe" + Chr(34)
-        processo.args = audioAAC
+        processo.args = Chr(34) + audioAAC + Chr(34)
         processo.hide = True
 
         DelegateRelatorio(lang.langArr(49), True)

@@ -106,8 +106,9 @@ Partial Public Class Form1
         myProcess2 = New Process()
 
         Try
-            myProcess2.StartInfo.FileName = proc.programa
-            myProcess2.StartInfo.Arguments = proc.args
+            ' A batch file runs through the command interpreter, as Windows starts it.
+            myProcess2.StartInfo.FileName = Environ("ComSpec")
+            myProcess2.StartInfo.Arguments = "/c """ & proc.programa & """ " & proc.args
             Select Case proc.hide
                 Case True
                     myProcess2.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -135,7 +136,8 @@ Partial Public Class Form1
 
         Try
 
-            myProcess.StartInfo.FileName = proc.programa
+            ' Mono starts no file whose name is wrapped in quotes.
+            myProcess.StartInfo.FileName = Replace(proc.programa, Chr(34), "")
             myProcess.StartInfo.Arguments = proc.args
             Select Case proc.hide
                 Case True

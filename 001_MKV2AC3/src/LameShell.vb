@@ -1,4 +1,3 @@
-Imports System.Threading
 
 ''' <summary>
 ''' The percentage a console encoder last printed, such as "42%".
@@ -24,7 +23,7 @@ Public Class LameShell
     ''' Returns at once; the program runs on a background thread.
     ''' </summary>
     Public Sub Start()
-        Dim t As New Thread(AddressOf executar)
+        Dim t As New Threading.Thread(AddressOf executar)
         t.IsBackground = True
         t.Start()
     End Sub
@@ -43,7 +42,7 @@ Public Class LameShell
             p.PriorityClass = CType(prior, ProcessPriorityClass)
         Catch
         End Try
-        Dim erros As New Thread(Sub() lerConsola(p.StandardError))
+        Dim erros As New Threading.Thread(Sub() lerConsola(p.StandardError))
         erros.Start()
         lerConsola(p.StandardOutput)
         erros.Join()

@@ -454,6 +454,7 @@ Partial Class Wizard
         '
         'anterior
         '
+        Me.anterior.Enabled = False
         Me.anterior.Location = New System.Drawing.Point(70, 367)
         Me.anterior.Name = "anterior"
         Me.anterior.Size = New System.Drawing.Size(87, 33)

@@ -23,6 +23,12 @@ Module UI
         Loop While Date.Now < t
     End Sub
 
+    ''' <summary>Moves a slider as the user's scroll does, raising its Scroll event.</summary>
+    Public Sub Scrolled(ByVal slider As TrackBar, ByVal value As Integer)
+        slider.Value = value
+        GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(slider, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Runs action; each message box it opens is answered and its text kept.</summary>
     Public Function Answering(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
         Dim texts As New List(Of String)
