@@ -193,7 +193,6 @@ Partial Public Class Form1
         Dim aftenCom As String
         Dim avsplugin As String
 
-        video = AviFiles(0, 0)
         video = GetDosPath(WorkingPath + "audio_" + trackMKV + ".wav")
         scripta = ""
 

@@ -304,7 +304,9 @@ Partial Public Class Form1
     End Sub
     Private Function GetDosPath(ByVal LongPath As String) As String
 
-        On Error GoTo L0
+        ' Try rather than On Error: under Mono a caught On Error leaves a later Thread.Abort
+        ' (Cancelar) undelivered, and kernel32 always fails there.
+        Try
         'Declare a variable of type long to store length of long file name.
         Dim lngLen As Long
         'Declare a variable of type integer to store short filename.
@@ -323,7 +325,8 @@ Partial Public Class Form1
         stPath = Trim(Strings.Left(ShortPath, intLen))
         ' Falls back to the long path when the API returns nothing or fails.
         If stPath <> "" Then Return stPath Else Return LongPath
-L0:
+        Catch
+        End Try
         Return LongPath
 
     End Function

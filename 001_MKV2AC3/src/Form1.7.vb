@@ -410,13 +410,23 @@ Partial Public Class Form1
     End Sub
 
     Private Sub proteger()
-
-
+        optionsAudio.Enabled = False
+        GroupBox2.Enabled = False
+        GroupBox5.Enabled = False
+        GroupBox4.Enabled = False
+        grupoNormalize.Enabled = False
+        GroupBox3.Enabled = False
     End Sub
 
 
     Private Sub desproteger()
-
+        optionsAudio.Enabled = True
+        GroupBox2.Enabled = True
+        GroupBox5.Enabled = True
+        GroupBox4.Enabled = RadioButton2.Checked
+        grupoNormalize.Enabled = True
+        GroupBox3.Enabled = True
+        Iniciar.Enabled = True
     End Sub
 
 

@@ -4,7 +4,7 @@ Module Media
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "mkv2ac3-media")
 
     ''' <summary>name.mkv with one audio track per codec (ac3, dca, aac) and, with subs, an SRT track.</summary>
-    Public Function Mkv(ByVal name As String, ByVal codecs As String(), Optional ByVal subs As Boolean = False) As String
+    Public Function Mkv(ByVal name As String, ByVal codecs As String(), Optional ByVal subs As Boolean = False, Optional ByVal seconds As Integer = 3) As String
         Dim file As String = Path.Combine(Folder, name & ".mkv")
         If IO.File.Exists(file) Then Return file
         Directory.CreateDirectory(Folder)
@@ -20,7 +20,7 @@ Module Media
             inputs &= " -i """ & srt & """"
             maps &= " -map " & (codecs.Length + 1) & " -c:s srt -metadata:s:s:0 language=por"
         End If
-        Run("ffmpeg", "-nostdin -v error -y " & inputs & " " & maps & " -t 3 -c:v libx264 -preset ultrafast -strict -2 """ & file & """")
+        Run("ffmpeg", "-nostdin -v error -y " & inputs & " " & maps & " -t " & seconds & " -c:v libx264 -preset ultrafast -strict -2 """ & file & """")
         Return file
     End Function
 
@@ -30,6 +30,12 @@ Module Media
         Dim output As String = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
         Return output
+    End Function
+
+    ''' <summary>What mkvmerge -i lists of a file's tracks, e.g. "video (AVC/H.264/MPEG-4p10)", "audio (AC-3)".</summary>
+    Public Function Tracks(ByVal file As String) As String()
+        Return Run("mkvmerge", "-i """ & file & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).
+            Where(Function(l) l.StartsWith("Track ID")).Select(Function(l) l.Substring(l.IndexOf(": ") + 2)).ToArray()
     End Function
 
     ''' <summary>Files dropped on the tree, through its DragDrop event as a user's drop raises it.</summary>

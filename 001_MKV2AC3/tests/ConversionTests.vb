@@ -1,0 +1,110 @@
+Public Class ConversionTests
+
+    ''' <summary>A Form1 with the files dropped and a fresh working folder, as a user sets it up.</summary>
+    Private Shared Function Prepared(ByVal eac3to As Boolean, ByVal ParamArray files As String()) As Form1
+        Dim f = NewMain()
+        Dim work = Path.Combine(Media.Folder, "work-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(work)
+        Drop(f, files)
+        f.TextBox1.Text = work
+        If eac3to Then
+            f.RadioButton2.Checked = True
+            ' What its Browse button (Button3) sets.
+            f.eac3toPath.Text = Path.Combine(Application.StartupPath, "eac3to", "eac3to.exe")
+            f.caminhoEac3to = f.eac3toPath.Text
+        End If
+        Return f
+    End Function
+
+    Private Shared Sub Finish(ByVal f As Form1)
+        Dim limit As Date = Date.Now.AddMinutes(2)
+        Do While f.Thread1.IsAlive And Date.Now < limit
+            Pump()
+        Loop
+        Pump()
+    End Sub
+
+    Private Shared Function Bitrates(ByVal file As String) As String()
+        Return Run("ffprobe", "-v error -select_streams a -show_entries stream=bit_rate -of csv=p=0 """ & file & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
+    <Fact>
+    Public Sub AftenConvertsEachSourceTypeOfEveryFileInTurn()
+        Dim multi = Mkv("multi", {"ac3", "dca", "aac"}, True)
+        Dim f = Prepared(False, Mkv("one", {"ac3"}), multi)
+        f.TreeView1.Nodes(1).Nodes("Subtitles").Nodes(0).Checked = True
+        f.dropABit.SelectedItem = "384"
+        f.temporarios.Checked = True
+        Scrolled(f.normTracker, 3)
+        f.Iniciar.PerformClick()
+        Finish(f)
+        Dim work = f.TextBox1.Text & "/"
+        Assert.Equal({"video (AVC/H.264/MPEG-4p10)", "audio (AC-3)"}, Tracks(work & "one_ac3.mkv"))
+        Assert.Equal({"video (AVC/H.264/MPEG-4p10)", "audio (AC-3)", "audio (AC-3)", "audio (AC-3)", "subtitles (SubRip/SRT)"}, Tracks(work & "multi_ac3.mkv"))
+        Assert.Equal({"384000", "384000", "384000"}, Bitrates(work & "multi_ac3.mkv"))
+        For Each kept In {"audio_norm_2.ac3", "dts_conv_3.ac3", "audio_map_4.ac3", "audio_4.wav", "subtitle_5.txt"}
+            Assert.True(IO.File.Exists(work & kept), kept)
+        Next
+        Assert.Contains("normalize(0.85)", IO.File.ReadAllText(work & "scripta.avs"))
+        Dim log = f.statusLista.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+        Assert.StartsWith("Conversion finished : ", log(log.Length - 4))
+        Assert.Equal(IO.Path.GetFullPath(f.WorkingPath), log.Last())
+        Assert.True(f.Iniciar.Enabled And f.GroupBox3.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Eac3toKeepsTheOriginalTracksAndDeletesTemporaries()
+        Dim multi = Mkv("multi", {"ac3", "dca", "aac"}, True)
+        Dim f = Prepared(True, multi)
+        f.dropABit.SelectedItem = "640"
+        f.keepOriginal.Checked = True
+        f.temporarios.Checked = False
+        f.Iniciar.PerformClick()
+        Finish(f)
+        Dim output = Path.Combine(f.TextBox1.Text, "multi_ac3.mkv")
+        ' The track order puts the converted tracks right after the video, the originals after them.
+        Assert.Equal({"video (AVC/H.264/MPEG-4p10)", "audio (AC-3)", "audio (AC-3)", "audio (AC-3)", "audio (AC-3)", "audio (DTS)", "audio (AAC)", "subtitles (SubRip/SRT)"}, Tracks(output))
+        Assert.Equal({"640000", "640000", "640000"}, Bitrates(output).Take(3).ToArray())
+        Assert.Equal({output}, Directory.GetFiles(f.TextBox1.Text))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StartChecksFilesThenEac3toThenWorkingFolder()
+        Dim f = NewMain()
+        Assert.Equal({"No files have been added."}, Answering(Sub() f.Iniciar.PerformClick()))
+        Drop(f, Mkv("one", {"ac3"}))
+        f.RadioButton2.Checked = True
+        Assert.Equal({"Please choose the path to eac3to."}, Answering(Sub() f.Iniciar.PerformClick()))
+        f.RadioButton1.Checked = True
+        Assert.Equal({"Please choose a working folder."}, Answering(Sub() f.Iniciar.PerformClick()))
+        Assert.Null(f.Thread1)
+        Assert.True(f.Iniciar.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CancelAsksThenStopsTheRun()
+        Dim f = Prepared(False, Mkv("long", {"dca"}, seconds:=120))
+        f.Iniciar.PerformClick()
+        Pump(1000)
+        Assert.Equal({"Cancel the conversion?"}, Answering(Sub() f.Cancelar.PerformClick(), DialogResult.Yes))
+        Finish(f)
+        Assert.False(IO.File.Exists(Path.Combine(f.TextBox1.Text, "long_ac3.mkv")))
+        Assert.True(f.Iniciar.Enabled And f.GroupBox2.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheWindowEndsTheRun()
+        Dim f = Prepared(False, Mkv("long", {"dca"}, seconds:=120))
+        f.Iniciar.PerformClick()
+        Pump(1000)
+        f.Close()
+        Finish(f)
+        Assert.False(f.Thread1.IsAlive)
+        Assert.False(IO.File.Exists(Path.Combine(f.TextBox1.Text, "long_ac3.mkv")))
+    End Sub
+
+End Class
