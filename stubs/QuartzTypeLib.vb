@@ -53,10 +53,7 @@ Namespace Global.QuartzTypeLib
 
         Public ReadOnly Property Duration As Double Implements IMediaPosition.Duration
             Get
-                Dim MI As New Global.MKV2AC3.MediaInfo
-                MI.Open(Filename)
-                Duration = Val(MI.Get_(Global.MKV2AC3.StreamKind.General, 0, "Duration", Global.MKV2AC3.InfoKind.Text, Global.MKV2AC3.InfoKind.Name)) / 1000
-                MI.Close()
+                Return New Global.DexterLib.MediaDet With {.Filename = Filename}.StreamLength
             End Get
         End Property
 
