@@ -77,7 +77,7 @@ Public Class MainWindowTests
         Dim credits = Application.OpenForms.OfType(Of frmCreditos).Single()
         Assert.Equal("Credits", credits.Text)
         credits.Close()
-        Assert.Contains("DONATION", "DONATION " & Answering(Sub() f.donate.PerformClick()).Single())
+        Assert.Contains("So why not to contribute ?", Answering(Sub() f.donate.PerformClick()).Single())
         f.Close()
     End Sub
 
