@@ -300,7 +300,7 @@ corrigeDAR:
     End Function
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error Resume Next
-        Dim extensoes As String = ("Video (MKV)|*.MKV")
+        Dim extensoes As String = ("Video (MKV)|*.MKV;*.mkv")
         Dim firstFile As String = ""
         Dim Title As String
         Dim oldTitle As String = ""
