@@ -295,7 +295,9 @@ Partial Public Class Form1
             Me.Refresh()
             TabLog.Refresh()
             TabProgramMain.Refresh()
-            Application.DoEvents()
+            ' A call the worker queued before the window closed runs after Form1_FormClosed:
+            ' DoEvents there would take the quit message, which Mono then drops.
+            If Not IsDisposed Then Application.DoEvents()
 
         Catch ex As Exception
         End Try

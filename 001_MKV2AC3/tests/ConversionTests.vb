@@ -98,12 +98,27 @@ Public Class ConversionTests
 
     <Fact>
     Public Sub ClosingTheWindowEndsTheRun()
-        Dim f = Prepared(False, Mkv("long", {"dca"}, seconds:=120))
-        f.Iniciar.PerformClick()
-        Pump(1000)
-        f.Close()
-        Finish(f)
-        Assert.False(f.Thread1.IsAlive)
+        ' The window runs as ModMain runs it, on a thread of its own, and is closed while the DTS
+        ' track converts; the program ends when Application.Run returns and the worker is gone.
+        Dim movie = Mkv("long", {"dca"}, seconds:=120)
+        Dim f As Form1 = Nothing
+        Dim ui As New Threading.Thread(
+            Sub()
+                f = Prepared(False, movie)
+                Dim closer As New Timer With {.Interval = 50}
+                AddHandler closer.Tick, Sub()
+                                            If f.statusLista.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).LastOrDefault() <> "Converting DTS to AC3..." Then Return
+                                            closer.Stop()
+                                            f.Close()
+                                        End Sub
+                f.Iniciar.PerformClick()
+                closer.Start()
+                Application.Run(f)
+            End Sub) With {.IsBackground = True}
+        ui.SetApartmentState(Threading.ApartmentState.STA)
+        ui.Start()
+        Assert.True(ui.Join(60000), "Application.Run did not return after the window closed")
+        Assert.True(f.Thread1.Join(10000))
         Assert.False(IO.File.Exists(Path.Combine(f.TextBox1.Text, "long_ac3.mkv")))
     End Sub
 
