@@ -9,8 +9,9 @@ for p in 001_MKV2AC3/tests/MKV2AC3.Tests.vbproj 002_TorsaVel/tests/TorsaVel.Test
 done
 runner=001_MKV2AC3/tests/bin/Release/net48/xunit.console.exe
 status=0
+# Without the right to raise a priority (CAP_SYS_NICE), as an ordinary user runs the program.
 for t in 001_MKV2AC3/tests/bin/Release/net48/MKV2AC3.Tests.dll 002_TorsaVel/tests/bin/Release/net48/TorsaVel.Tests.dll; do
-  xvfb-run -a mono "$runner" "$t" -parallel none -noshadow | tee -a /tmp/mkv2ac3-tests.$$ || status=1
+  xvfb-run -a setpriv --bounding-set -sys_nice mono "$runner" "$t" -parallel none -noshadow | tee -a /tmp/mkv2ac3-tests.$$ || status=1
 done
 # One closing line for all runs: "N passed, N failed".
 grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' /tmp/mkv2ac3-tests.$$ |

@@ -117,9 +117,13 @@ Partial Public Class Form1
             End Select
             myProcess2.Start()
             ' PriorityClass can only be set on a running process, hence the HasExited check;
-            ' RealTime is used only when multicore is checked.
+            ' RealTime is used only when multicore is checked. Where the system refuses it
+            ' (Windows then gives High, Mono throws), the tool runs on at its own priority.
             If Not myProcess2.HasExited Then
-                If multicore.Checked Then myProcess2.PriorityClass = ProcessPriorityClass.RealTime '256
+                Try
+                    If multicore.Checked Then myProcess2.PriorityClass = ProcessPriorityClass.RealTime '256
+                Catch
+                End Try
             End If
             myProcess2.WaitForExit()
             ' Start failures are swallowed, leaving pExitCode2 with the value from the previous
@@ -147,7 +151,11 @@ Partial Public Class Form1
             End Select
             myProcess.Start()
             If Not myProcess.HasExited Then
-                If multicore.Checked Then myProcess.PriorityClass = ProcessPriorityClass.RealTime '256
+                ' As in AudioProcess, a refused RealTime leaves the tool at its own priority.
+                Try
+                    If multicore.Checked Then myProcess.PriorityClass = ProcessPriorityClass.RealTime '256
+                Catch
+                End Try
             End If
             myProcess.WaitForExit()
             ' Start failures are swallowed, leaving pExitCode with the value from the previous

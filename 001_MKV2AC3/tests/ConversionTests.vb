@@ -35,6 +35,8 @@ Public Class ConversionTests
         f.TreeView1.Nodes(1).Nodes("Subtitles").Nodes(0).Checked = True
         f.dropABit.SelectedItem = "384"
         f.temporarios.Checked = True
+        ' MultiCore raises each tool's priority where the system allows it; test.sh runs without that right.
+        f.multicore.Checked = True
         Scrolled(f.normTracker, 3)
         f.Iniciar.PerformClick()
         Finish(f)
