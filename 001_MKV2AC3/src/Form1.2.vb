@@ -61,6 +61,8 @@ Partial Public Class Form1
             If IsNothing(Me.myProcess) = False Then
                 If myProcess.HasExited = False Then
                     Me.myProcess.Kill()
+                    ' Kill only starts the ending: waiting for it keeps HasExited from being read after Dispose.
+                    myProcess.WaitForExit()
                 End If
                 If myProcess.HasExited = False Then
                     myProcess.Dispose()
@@ -72,6 +74,7 @@ Partial Public Class Form1
             If IsNothing(myProcess2) = False Then
                 If myProcess2.HasExited = False Then
                     Me.myProcess2.Kill()
+                    myProcess2.WaitForExit()
                 End If
                 If myProcess2.HasExited = False Then
                     myProcess2.Dispose()

@@ -444,7 +444,7 @@ Err:
         dosInput = GetDosPath(ListBox1.Items(indice))
         ' A short path is passed unquoted. The long name is quoted so that spaces survive on the
         ' command line.
-        If dosInput = "" Then dosInput = """" & ListBox1.Items(indice) & """"
+        If dosInput = ListBox1.Items(indice) Then dosInput = """" & ListBox1.Items(indice) & """"
         audioOutput = WorkingPath & "subtitle_" & trackTXT & ".txt"
 
         processo.programa = """" & startupfolder & "mkvtoolnix\mkvextract.exe"""

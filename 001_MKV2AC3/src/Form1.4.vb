@@ -29,7 +29,7 @@ Partial Public Class Form1
         ' If no short path comes back, the quoted long path is used.
         dosPath = GetDosPath(ListBox1.Items(indice))
 
-        If dosPath = "" Then
+        If dosPath = ListBox1.Items(indice) Then
             dosPath = Chr(34) & ListBox1.Items(indice) & Chr(34)
         End If
 
@@ -242,7 +242,9 @@ Partial Public Class Form1
         End If
 
         avsplugin = Replace(avsplugin, "#NORM#", frames, 1, -1)
-        avsplugin = Replace(avsplugin, "#FUNCAO#", "", 1, -1)
+        ' The gain block follows the source, so it works on the decoded audio.
+        avsplugin = Replace(avsplugin, "#FUNCAO#", scripta, 1, -1)
+        scripta = ""
 
 
         ' The leading # turns the localized text into an AviSynth comment line.
@@ -268,8 +270,9 @@ Partial Public Class Form1
         End Try
 
 
-        ' This text goes to aften's -b exactly as typed.
+        ' This text goes to aften's -b as chosen; with none chosen, 448.
         Dim r As String = dropABit.Text
+        If Not IsNumeric(r) Then r = "448"
 
 
         ' Six or seven channels are encoded with aften -acmod 7. Two channels and any other count,
@@ -530,10 +533,10 @@ Partial Public Class Form1
 
             End If
 
-            ' The trailing comma is cut off here. If no audio track was enabled, order is empty,
-            ' Len minus 1 is -1, and Strings.Left throws an ArgumentException.
-            audioTipo(NumeroEpisodio).trackorder = " --track-order " + Chr(34) + _
-                Strings.Left(audioTipo(NumeroEpisodio).order, Len(audioTipo(NumeroEpisodio).order) - 1) + Chr(34)
+            ' The trailing comma is cut off here. If no audio track was enabled, order is empty and
+            ' the source's own track order is kept.
+            audioTipo(NumeroEpisodio).trackorder = If(audioTipo(NumeroEpisodio).order = "", "", " --track-order " + Chr(34) + _
+                Strings.Left(audioTipo(NumeroEpisodio).order, Len(audioTipo(NumeroEpisodio).order) - 1) + Chr(34))
 
             Thread1.Priority = ThreadPriority.Highest
 
@@ -555,13 +558,13 @@ Partial Public Class Form1
                 If multicore.Checked Then
                     processo.args = " -o " & nomeMKV & temp & _
                         " --priority highest " + _
-                        GetDosPath(ListBox1.Items(NumeroEpisodio)) & _
+                        Chr(34) & GetDosPath(ListBox1.Items(NumeroEpisodio)) & Chr(34) & _
                         audioTipo(NumeroEpisodio).audios & _
                        audioTipo(NumeroEpisodio).trackorder
                 Else
                     processo.args = " -o " & nomeMKV & temp & _
                         " " + _
-                        GetDosPath(ListBox1.Items(NumeroEpisodio)) & _
+                        Chr(34) & GetDosPath(ListBox1.Items(NumeroEpisodio)) & Chr(34) & _
                         audioTipo(NumeroEpisodio).audios & _
                         audioTipo(NumeroEpisodio).trackorder
                 End If
@@ -570,7 +573,7 @@ Partial Public Class Form1
             Else
                 If multicore.Checked Then
                     processo.args = " -o " & nomeMKV & temp & _
-                    " --priority highest" + " -A -S " + GetDosPath(ListBox1.Items(NumeroEpisodio)) & _
+                    " --priority highest" + " -A -S " + Chr(34) + GetDosPath(ListBox1.Items(NumeroEpisodio)) + Chr(34) & _
                     " " & _
                     audioTipo(NumeroEpisodio).audios & _
                     audioTipo(NumeroEpisodio).legendas & _
@@ -578,7 +581,7 @@ Partial Public Class Form1
                    audioTipo(NumeroEpisodio).trackorder
                 Else
                     processo.args = " -o " & nomeMKV & temp & _
-                   " -A -S " + GetDosPath(ListBox1.Items(NumeroEpisodio)) & _
+                   " -A -S " + Chr(34) + GetDosPath(ListBox1.Items(NumeroEpisodio)) + Chr(34) & _
                    " " & _
                    audioTipo(NumeroEpisodio).audios & _
                    audioTipo(NumeroEpisodio).legendas & _
@@ -669,9 +672,9 @@ L0:
         Dim ac3 As String = ""
         ac3 = GetDosPath(WorkingPath)
 
-        ' If no short path comes back, the quoted long path is used.
+        ' If no short path comes back, the long path is used; besWeetStr quotes it.
         If ac3 = "" Then
-            ac3 = Chr(34) & WorkingPath + "audio_menu.ac3" & Chr(34)
+            ac3 = WorkingPath + "audio_menu.ac3"
         Else
             ac3 = ac3 & "audio_menu.ac3"
         End If
@@ -683,9 +686,9 @@ L0:
             """ ) -ssrc( --rate 48000 ) -ac3enc( -b 256 ) "
         Dim wavi As String = Chr(34) & startupfolder + "Besweet\besweet.exe" & Chr(34)
         Dim dolbyStr As String = wavi & besWeetStr
-        ' The batch file goes to the root of drive C: whatever WorkingPath is. Finally closes the
-        ' writer even if Write fails.
-        writer = New StreamWriter("C:\BESA.BAT", _
+        ' The batch file goes to the working folder, as the other batch files do. Finally closes
+        ' the writer even if Write fails.
+        writer = New StreamWriter(WorkingPath + "BESA.BAT", _
                 False, _
                 System.Text.Encoding.GetEncoding("iso-8859-1"))
         Try
@@ -694,7 +697,7 @@ L0:
             writer.Close()
         End Try
 
-        processo.programa = "C:\BESA.BAT"
+        processo.programa = WorkingPath + "BESA.BAT"
         processo.args = ""
         processo.hide = True
 
@@ -717,7 +720,8 @@ L0:
 
     ''' <summary>
     ''' Stops the worker threads, external processes and timers. An exception at any step skips
-    ''' every remaining step, including stopping the timers.
+    ''' every remaining step, including stopping the timers; a killed process is waited for, so
+    ''' HasExited is never read after Dispose.
     ''' </summary>
     Private Sub limparMemoriaFinal()
 
@@ -745,6 +749,7 @@ L0:
 
                 If Not myProcess.HasExited Then
                     myProcess.Kill()
+                    myProcess.WaitForExit()
                 End If
 
                 If Not myProcess.HasExited Then
@@ -760,6 +765,7 @@ L0:
 
                 If Not myProcess2.HasExited Then
                     myProcess2.Kill()
+                    myProcess2.WaitForExit()
                 End If
 
                 If Not myProcess2.HasExited Then
@@ -804,6 +810,7 @@ L0:
 
                 If Not myProcess.HasExited Then
                     myProcess.Kill()
+                    myProcess.WaitForExit()
                 End If
 
                 If Not myProcess.HasExited Then
@@ -820,6 +827,7 @@ L0:
 
                 If Not myProcess2.HasExited Then
                     myProcess2.Kill()
+                    myProcess2.WaitForExit()
                 End If
 
                 If Not myProcess2.HasExited Then

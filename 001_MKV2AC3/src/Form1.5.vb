@@ -126,12 +126,12 @@ Partial Public Class Form1
                 End Try
             End If
             myProcess2.WaitForExit()
-            ' Start failures are swallowed, leaving pExitCode2 with the value from the previous
-            ' run.
+            ' A start failure sets pExitCode2 to -1, so no earlier run's value stays behind.
             pExitCode2 = myProcess2.ExitCode
             myProcess2.Dispose()
             myProcess2.Close()
         Catch ex As Exception
+            pExitCode2 = -1
         End Try
 
     End Sub
@@ -158,13 +158,13 @@ Partial Public Class Form1
                 End Try
             End If
             myProcess.WaitForExit()
-            ' Start failures are swallowed, leaving pExitCode with the value from the previous
-            ' run.
+            ' A start failure sets pExitCode to -1, so no earlier run's value stays behind.
             pExitCode = myProcess.ExitCode
             myProcess.Dispose()
             myProcess.Close()
             myProcess = Nothing
         Catch ex As Exception
+            pExitCode = -1
         End Try
     End Sub
     Private Sub fastProcess(ByVal proc As rsProc)
@@ -226,10 +226,10 @@ Partial Public Class Form1
                     myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
             End Select
             myProcess.Start()
-            ' The process gets at most one second before it is killed; only a Win32Exception is
-            ' reported to the user.
+            ' The process gets at most one second before it is killed, if it is still running;
+            ' only a Win32Exception is reported to the user.
             myProcess.WaitForExit(1000)
-            myProcess.Kill()
+            If Not myProcess.HasExited Then myProcess.Kill()
             myProcess.Dispose()
             myProcess.Close()
         Catch ex As Win32Exception
@@ -459,6 +459,7 @@ L0:
         size = CLng(Pos / 1152 * MS_frame)
 
 L0:
+        If fs IsNot Nothing Then fs.Close()
         Return size.ToString
 
     End Function
@@ -535,8 +536,9 @@ L0:
             myProcess.StartInfo.UseShellExecute = False
             myProcess.StartInfo.RedirectStandardOutput = True
             myProcess.Start()
-            If wait Then myProcess.WaitForExit()
+            ' The output is read before waiting, so a full pipe cannot hold up the program.
             consoleOut = myProcess.StandardOutput.ReadToEnd()
+            If wait Then myProcess.WaitForExit()
             myProcess.Dispose()
             myProcess.Close()
         Catch ex As ComponentModel.Win32Exception
@@ -589,7 +591,7 @@ L0:     MsgBox(Err.Description)
         If Strings.Right(startupfolder, 1) <> "\" Then startupfolder = startupfolder & "\"
 
         filme = GetDosPath(item)
-        If filme = "" Then filme = Chr(34) & item & Chr(34)
+        If filme = item Then filme = Chr(34) & item & Chr(34)
         ' mkvinfo is expected under mkvtoolnix in startupfolder, which gets a trailing backslash
         ' first.
         processo.programa = Chr(34) & startupfolder & "mkvtoolnix\mkvinfo.exe" & Chr(34)
@@ -625,11 +627,11 @@ L0:
         If Strings.Right(startupfolder, 1) <> "\" Then startupfolder = startupfolder & "\"
 
         file = GetDosPath(item)
-        If file = "" Then file = Chr(34) & item & Chr(34)
+        If file = item Then file = Chr(34) & item & Chr(34)
         processo.programa = Chr(34) & startupfolder & "mkvtoolnix\mkvextract.exe" & Chr(34)
         ' mkvextract writes the timestamps of the given track to timecode.txt in WorkingPath; the
         ' file is removed after reading.
-        processo.args = "timecodes_v2 " & file & " " & trackNum & ":" & out
+        processo.args = "timecodes_v2 " & file & " " & trackNum & ":" & Chr(34) & out & Chr(34)
 
         processo.hide = True
         startProcess(processo, False)
@@ -661,7 +663,7 @@ L0:
         If Strings.Right(startupfolder, 1) <> "\" Then startupfolder = startupfolder & "\"
 
         filme = GetDosPath(item)
-        If filme = "" Then filme = Chr(34) & item & Chr(34)
+        If filme = item Then filme = Chr(34) & item & Chr(34)
         processo.programa = Chr(34) & startupfolder & "mkvtoolnix\mkvinfo.exe" & Chr(34)
         processo.args = filme
         processo.hide = True

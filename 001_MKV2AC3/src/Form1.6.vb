@@ -222,7 +222,7 @@ Partial Public Class Form1
 
             AudioCodec = aInfo.Get_(StreamKind.Audio, 0, "Codec", InfoKind.Text, InfoKind.Name)
             If AudioCodec = "" Then AudioCodec = aInfo.Get_(StreamKind.Audio, 0, "Codec/Info", InfoKind.Text, InfoKind.Name)
-            If Strings.Left(AudioCodec, 4) = "AAC" Then AudioCodec = "AAC"
+            If Strings.Left(AudioCodec, 3) = "AAC" Then AudioCodec = "AAC"
             Select Case AudioCodec
                 Case "MPA1L1"
                     AudioCodec = "MPEG-1 Audio layer 1"
@@ -295,6 +295,7 @@ Partial Public Class Form1
         Exit Sub
 
 ErroMediaInfo:
+        If aInfo IsNot Nothing Then aInfo.Close()
         MsgBox("Invalid Movie :" & item & vbCrLf & vbCrLf & vbCrLf & Err.Description, MsgBoxStyle.Critical)
     End Sub
 
@@ -352,6 +353,7 @@ ErroMediaInfo:
         Exit Sub
 
 ErroMediaOrdering:
+        If aInfo IsNot Nothing Then aInfo.Close()
     End Sub
 
 

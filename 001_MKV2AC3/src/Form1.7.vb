@@ -15,10 +15,10 @@ Partial Public Class Form1
 
         Call DelegateRelatorio(lang.langArr(59) & " " & tipo & " " & lang.langArr(60), True)
         processo.programa = GetDosPath(caminhoEac3to)
-        ' When GetDosPath returns an empty string, the full path is quoted instead so spaces in it
-        ' survive the command line. The output paths below use the same fallback.
+        ' When GetDosPath finds no short path it returns the full one, which is quoted so spaces in
+        ' it survive the command line. The output paths below are quoted as they are built.
         Dim dtsFile As String = GetDosPath(ListBox1.Items(inx))
-        If (dtsFile = "") Then
+        If (dtsFile = ListBox1.Items(inx)) Then
             dtsFile = """"c & ListBox1.Items(inx) & """"c
         End If
         ' Values from 320 to 640 are kept; empty, non-numeric or out-of-range text leaves 448.
@@ -94,9 +94,8 @@ Partial Public Class Form1
         Dim comando2 As String
         Dim bitrate As Integer
 
-        ' Exit Do below is the only way out of this loop. A pass that leaves no output file sets
-        ' _erro, so the next pass writes the script without the normalization block and runs
-        ' again.
+        ' A pass that leaves no output file sets _erro, so the next pass writes the script without
+        ' the normalization block and runs again; when that pass fails too, the loop ends.
         Do
             comando = ""
             dtsOutput = adts
@@ -165,7 +164,7 @@ Partial Public Class Form1
             ' wavi writes the script's audio to standard output, and aften reads it from "-"
             ' through the pipe. -acmod 7 is the AC-3 3/2 layout. -readtoeof 1 makes aften read the
             ' piped stream to its end instead of trusting the length in its header.
-            comando3 = " " & """" & GetDosPath(WorkingPath & "scripta.avs") & """ - | " & GetDosPath(startupfolder & "avi2wav\aften.exe") & " -acmod 7 -pad 0  -readtoeof 1 -v 0 -b " & bitrate.ToString & " - " & """" & GetDosPath(WorkingPath) & "dts_conv_" & trackMKV & ".ac3" & """"
+            comando3 = " " & """" & GetDosPath(WorkingPath & "scripta.avs") & """ - | """ & GetDosPath(startupfolder & "avi2wav\aften.exe") & """ -acmod 7 -pad 0  -readtoeof 1 -v 0 -b " & bitrate.ToString & " - " & """" & GetDosPath(WorkingPath) & "dts_conv_" & trackMKV & ".ac3" & """"
             comando2 = """" & startupfolder & "avi2wav\wavi.exe" & """" & comando3
 
             Try
@@ -195,6 +194,7 @@ Partial Public Class Form1
                 Exit Do
             End If
             Call DelegateRelatorio("ERROR ! " & lang.langArr(83), False)
+            If _erro Then Exit Do
             _erro = True
         Loop
         deleteTmp("*.txt")
@@ -260,7 +260,9 @@ Partial Public Class Form1
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
+        ' With no bitrate chosen, aften gets 448, as eac3to does.
         bitrate = dropABit.Text
+        If Not IsNumeric(bitrate) Then bitrate = "448"
 
         ' Only "6ch" forces -acmod 7. Any other value leaves -acmod out, so the channel layout is
         ' left to aften.
@@ -432,7 +434,8 @@ Partial Public Class Form1
 
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
         On Error Resume Next
-        Dim lastIndex As Integer
+        ' With no node selected, reading its index fails and lastIndex stays -1.
+        Dim lastIndex As Integer = -1
         Dim x As Integer
         lastIndex = TreeView1.SelectedNode.Index
         If TreeView1.GetNodeCount(False) = 0 Or lastIndex < 0 Then Exit Sub

@@ -30,7 +30,8 @@ Public Class ConversionTests
 
     <Fact>
     Public Sub AftenConvertsEachSourceTypeOfEveryFileInTurn()
-        Dim multi = Mkv("multi", {"ac3", "dca", "aac"}, True)
+        ' A name with a space, which reaches the tools only as a quoted argument.
+        Dim multi = Mkv("multi track", {"ac3", "dca", "aac"}, True)
         Dim f = Prepared(False, Mkv("one", {"ac3"}), multi)
         f.TreeView1.Nodes(1).Nodes("Subtitles").Nodes(0).Checked = True
         f.dropABit.SelectedItem = "384"
@@ -42,8 +43,8 @@ Public Class ConversionTests
         Finish(f)
         Dim work = f.TextBox1.Text & "/"
         Assert.Equal({"video (AVC/H.264/MPEG-4p10)", "audio (AC-3)"}, Tracks(work & "one_ac3.mkv"))
-        Assert.Equal({"video (AVC/H.264/MPEG-4p10)", "audio (AC-3)", "audio (AC-3)", "audio (AC-3)", "subtitles (SubRip/SRT)"}, Tracks(work & "multi_ac3.mkv"))
-        Assert.Equal({"384000", "384000", "384000"}, Bitrates(work & "multi_ac3.mkv"))
+        Assert.Equal({"video (AVC/H.264/MPEG-4p10)", "audio (AC-3)", "audio (AC-3)", "audio (AC-3)", "subtitles (SubRip/SRT)"}, Tracks(work & "multi track_ac3.mkv"))
+        Assert.Equal({"384000", "384000", "384000"}, Bitrates(work & "multi track_ac3.mkv"))
         For Each kept In {"audio_norm_2.ac3", "dts_conv_3.ac3", "audio_map_4.ac3", "audio_4.wav", "subtitle_5.txt"}
             Assert.True(IO.File.Exists(work & kept), kept)
         Next
@@ -57,14 +58,14 @@ Public Class ConversionTests
 
     <Fact>
     Public Sub Eac3toKeepsTheOriginalTracksAndDeletesTemporaries()
-        Dim multi = Mkv("multi", {"ac3", "dca", "aac"}, True)
+        Dim multi = Mkv("multi track", {"ac3", "dca", "aac"}, True)
         Dim f = Prepared(True, multi)
         f.dropABit.SelectedItem = "640"
         f.keepOriginal.Checked = True
         f.temporarios.Checked = False
         f.Iniciar.PerformClick()
         Finish(f)
-        Dim output = Path.Combine(f.TextBox1.Text, "multi_ac3.mkv")
+        Dim output = Path.Combine(f.TextBox1.Text, "multi track_ac3.mkv")
         ' The track order puts the converted tracks right after the video, the originals after them.
         Assert.Equal({"video (AVC/H.264/MPEG-4p10)", "audio (AC-3)", "audio (AC-3)", "audio (AC-3)", "audio (AC-3)", "audio (DTS)", "audio (AAC)", "subtitles (SubRip/SRT)"}, Tracks(output))
         Assert.Equal({"640000", "640000", "640000"}, Bitrates(output).Take(3).ToArray())
@@ -122,6 +123,49 @@ Public Class ConversionTests
         Assert.True(ui.Join(60000), "Application.Run did not return after the window closed")
         Assert.True(f.Thread1.Join(10000))
         Assert.False(IO.File.Exists(Path.Combine(f.TextBox1.Text, "long_ac3.mkv")))
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyBitrateEncodesAC3AndAACAt448()
+        Dim f = Prepared(False, Mkv("ac3aac", {"ac3", "aac"}))
+        f.dropABit.SelectedIndex = -1
+        f.Iniciar.PerformClick()
+        Finish(f)
+        Assert.Equal({"448000", "448000"}, Bitrates(Path.Combine(f.TextBox1.Text, "ac3aac_ac3.mkv")))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AFileWithEveryAudioTrackUncheckedKeepsItsVideoAndTheNextFileFollows()
+        Dim f = Prepared(False, Mkv("multi", {"ac3", "dca", "aac"}, True), Mkv("one", {"ac3"}))
+        For Each t As TreeNode In f.TreeView1.Nodes(0).Nodes("Audio").Nodes
+            t.Checked = False
+        Next
+        f.keepOriginal.Checked = False
+        f.Iniciar.PerformClick()
+        Finish(f)
+        Dim work = f.TextBox1.Text & "/"
+        Assert.Equal({"video (AVC/H.264/MPEG-4p10)"}, Tracks(work & "multi_ac3.mkv"))
+        Assert.Equal({"video (AVC/H.264/MPEG-4p10)", "audio (AC-3)"}, Tracks(work & "one_ac3.mkv"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ADtsEncodeThatWritesNothingIsReportedOnceRetriedAndTheRunEnds()
+        Dim f = Prepared(False, Mkv("dts", {"dca"}))
+        ' The program's tools without avi2wav\aften.exe, as a broken install leaves them.
+        Dim tools = Path.Combine(Media.Folder, "no-aften")
+        Directory.CreateDirectory(Path.Combine(tools, "avi2wav"))
+        Run("cp", "-r """ & Path.Combine(Application.StartupPath, "mkvtoolnix") & """ """ & tools & """")
+        Run("cp", """" & Path.Combine(Application.StartupPath, "avi2wav", "wavi.exe") & """ """ & Path.Combine(tools, "avi2wav") & """")
+        f.startupfolder = tools
+        f.Iniciar.PerformClick()
+        Finish(f)
+        Assert.False(f.Thread1.IsAlive)
+        Dim log = f.statusLista.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+        Assert.Equal(2, log.Count(Function(l) l.EndsWith("ERROR ! file not created")))
+        Assert.StartsWith("Conversion finished : ", log(log.Length - 4))
+        f.Close()
     End Sub
 
 End Class
