@@ -83,14 +83,14 @@ Module AviInfo
         framesS = MediaInfoDll.Get_(StreamKind.Video, 0, "framecount", InfoKind.Text, InfoKind.Name)
         movieHeight = CInt(MediaInfoDll.Get_(StreamKind.Video, 0, "Height", InfoKind.Text, InfoKind.Name))
         movieWidth = CInt(MediaInfoDll.Get_(StreamKind.Video, 0, "Width", InfoKind.Text, InfoKind.Name))
-        ' Double.TryParse uses the current culture and accepts group separators. Stripping ".000"
-        ' keeps "25.000" from becoming 25000 where "." separates thousands.
+        ' MediaInfo writes the rate with a "." decimal point, such as "59.940", so it is parsed
+        ' in the invariant culture whatever the machine's culture is. Stripping ".000" leaves
+        ' "25.000" as "25".
         frameRateS = Replace(MediaInfoDll.Get_(StreamKind.Video, 0, "FrameRate", InfoKind.Text, InfoKind.Name), ".000", "")
         Dim fr As Boolean
         ' If parsing fails, frameRate is 0.
-        fr = Double.TryParse(frameRateS, frameRate)
-        ' These two lines catch "23.976" and "29.970" when they were read as thousands and restore
-        ' the real rates.
+        fr = Double.TryParse(frameRateS, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, frameRate)
+        ' These two lines would restore "23.976" and "29.970" had they been read as thousands.
         If frameRate = 23976 Then frameRate = 23.976
         If frameRate = 29970 Then frameRate = 29.97
         Return framesS
@@ -119,8 +119,9 @@ Fallo:
                 ' For example, dwRate 30000 over dwScale 1001 gives 29.970.
                 frameRate = Math.Round(myInfo.dwRate / myInfo.dwScale, 3)
                 Frames = CStr(myInfo.dwLength)
-                ' The handle is released before any fallback.
+                ' The handle and the library are released before any fallback.
                 AVIFileRelease(pfile)
+                AVIFileExit()
                 ' A zero rate counts as unusable AVI data.
                 If frameRate = 0 Then
                     Return ByPass(aviFile)
@@ -129,9 +130,11 @@ Fallo:
                 End If
             Else
                 AVIFileRelease(pfile)
+                AVIFileExit()
                 Return ByPass(aviFile)
             End If
         Else
+            AVIFileExit()
             Return ByPass(aviFile)
         End If
     End Function

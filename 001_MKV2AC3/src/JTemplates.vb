@@ -8,8 +8,9 @@ Public Class JTemplates
     Private Sub JTemplates_Load(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles MyBase.Load
 
+        ' Read through memory, so the image file is not held open while the dialog shows it.
         If jobsM.pathImagem IsNot Nothing Then
-            CapsImagem.Image = Bitmap.FromFile(jobsM.pathImagem)
+            CapsImagem.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(jobsM.pathImagem)))
         End If
 
         If language = "english" Then
@@ -88,9 +89,9 @@ Public Class JTemplates
         open.FilterIndex = 2
         open.RestoreDirectory = False
         If open.ShowDialog = Windows.Forms.DialogResult.OK Then
-            CapsImagem.Image = Bitmap.FromFile(open.FileName)
-            ' Only exactly 720x576 is accepted. On a mismatch the preview keeps showing the
-            ' rejected image while jobsM.pathImagem keeps its old value.
+            CapsImagem.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(open.FileName)))
+            ' Only exactly 720x576 is accepted. On a mismatch the preview goes back to the job's
+            ' image, which jobsM.pathImagem keeps.
             If CapsImagem.Image.Width <> 720 Or CapsImagem.Image.Height <> 576 Then
                 If language = "english" Then
                     MessageBox.Show("GIF Image out of valid resolution (720x576)", _
@@ -101,12 +102,15 @@ Public Class JTemplates
                 "Erro Crítico", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, _
                 MessageBoxOptions.DefaultDesktopOnly)
                 End If
+                CapsImagem.Image = If(jobsM.pathImagem Is Nothing, Nothing, Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(jobsM.pathImagem))))
                 Exit Sub
             Else
                 ' The job points at a JPEG copy, not the chosen GIF, and every accepted image
-                ' overwrites the same file.
-                CapsImagem.Image.Save("c:\imagem.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
-                jobsM.pathImagem = "c:\imagem.jpg"
+                ' overwrites the same file, in the user's temporary folder. A failed save leaves
+                ' the job's image as it was and is shown.
+                Dim imagem As String = IO.Path.Combine(IO.Path.GetTempPath(), "imagem.jpg")
+                CapsImagem.Image.Save(imagem, System.Drawing.Imaging.ImageFormat.Jpeg)
+                If Err.Number = 0 Then jobsM.pathImagem = imagem Else MessageBox.Show(Err.Description)
             End If
         End If
         Refresh()
@@ -142,11 +146,12 @@ Public Class JTemplates
             ' set on load.
             Button4.Text = nomeAudio()
             ' This tests the file name shown on the button, so a folder name containing ".MP3"
-            ' also matches. The flag is only ever set to True here, so picking an AC3 after an MP3
-            ' leaves it True.
+            ' also matches. Each pick sets the flag anew, so an AC3 picked after an MP3 clears it.
             If InStr(UCase(Button4.Text), ".WAV") <> 0 Or _
                 InStr(UCase(Button4.Text), ".MP3") <> 0 Then
                 jobsM.converterAudio = True
+            Else
+                jobsM.converterAudio = False
             End If
         End If
     End Sub

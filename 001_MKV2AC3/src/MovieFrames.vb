@@ -210,6 +210,7 @@ Public Class MovieFrames
         formatImage.m_nCaptionFontHeight = 12
         formatImage.m_nCaptionFontLeftSpace = 8
         Dim imgBmp2 As Bitmap = formatImage.GetMenuBitmap(imgBmp, Mwidth, Mheight)
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = imgBmp2
         ' The unscaled frame is released once the scaled image is made. PictureBox1 keeps imgBmp2,
         ' and that is the image Button1_Click saves.
@@ -332,8 +333,10 @@ getBmp_Error:
     End Sub
 
     Private Sub HScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBar1.Scroll
-        ' TextBox1 shows the position the scroll is moving to.
+        ' TextBox1 shows the position the scroll is moving to; Value only takes it after this
+        ' event, so it is set here for carregarFrame to load that frame.
         Me.TextBox1.Text = e.NewValue
+        HScrollBar1.Value = e.NewValue
         carregarFrame()
     End Sub
 

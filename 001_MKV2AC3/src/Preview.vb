@@ -87,15 +87,17 @@ Public Class Preview
 
         pMC = New QuartzTypeLib.FilgraphManagerClass
         pMC.RenderFile(filme)
+        ' A file the graph cannot render is said, and the rest of the graph is not set up.
+        If Err.Number <> 0 Then MessageBox.Show(Err.Description) : Exit Sub
         info = DirectCast(pMC, QuartzTypeLib.IBasicVideo)
         pVW = DirectCast(pMC, QuartzTypeLib.IVideoWindow)
 
         vScrool = DirectCast(pMC, QuartzTypeLib.IMediaPosition)
         m_IMediaEventEx = CType(pMC, QuartzTypeLib.IMediaEventEx)
         m_IMediaEventEx.SetNotifyWindow(Me.Handle.ToInt32, WM_GRAPHNOTIFY, 0)
-        ' Duration is in seconds, so each scroll step is one second, and 90.6 s gives a maximum of
-        ' 91.
-        Me.HScrollBar1.Maximum = CInt(vScrool.Duration)
+        ' Duration is in seconds, so each scroll step is one second, and 90.6 s lets the bar reach
+        ' 91: a scroll bar stops at Maximum - LargeChange + 1, so LargeChange - 1 is added.
+        Me.HScrollBar1.Maximum = CInt(vScrool.Duration) + Me.HScrollBar1.LargeChange - 1
         pVW.AutoShow = -1
         pVW.AutoShow = -1 'essential
         ' Same value as WS_CLIPCHILDREN Or WS_CLIPSIBLINGS.

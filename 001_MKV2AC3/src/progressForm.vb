@@ -24,16 +24,25 @@ Public Class progressForm
 
     End Sub
 
+    ''' <summary>
+    ''' LameShell raises its events on its own threads, so the form is updated and closed through
+    ''' Invoke, on the thread that owns it; once the form is gone there is nothing to update.
+    ''' </summary>
     Private Sub audioConsola_Done() Handles audioConsola.Done
         ' The flag is set before closing so the main form sees the finish after this one is gone.
         frm.besPronto = True
-        Me.Close()
+        Try
+            Me.Invoke(New MethodInvoker(AddressOf Me.Close))
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub audioConsola_Progress(ByRef Progress As LameProgress) Handles audioConsola.Progress
-
-        Label1.Text = Progress.PercentDone
-
+        Dim percentagem As String = Progress.PercentDone
+        Try
+            Me.Invoke(New MethodInvoker(Sub() Label1.Text = percentagem))
+        Catch ex As Exception
+        End Try
     End Sub
 
    

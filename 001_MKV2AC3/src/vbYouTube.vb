@@ -53,9 +53,9 @@ exitFunction:
 
         ' An empty ID stops the download and swaps the text box to a sample link.
         If id = "" Then
-            exemplo &= vbNewLine & "http://www.youtube.com/watch?v=nsYaIazRI40&mode=related&search="
+            Dim exemplos As String = exemplo & vbNewLine & "http://www.youtube.com/watch?v=nsYaIazRI40&mode=related&search="
             MessageBox.Show("Enter a valid Youtube video URL" & vbNewLine & vbNewLine & _
-                            "Example :" & vbNewLine & vbNewLine & exemplo, "Warning", _
+                            "Example :" & vbNewLine & vbNewLine & exemplos, "Warning", _
                             MessageBoxButtons.OK, MessageBoxIcon.Error, _
                             MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly)
             VideoName.Text = "http://www.youtube.com/watch?v=1j5_7V0DMkA"
@@ -93,6 +93,9 @@ exitFunction:
 
     Private Sub cliente_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles cliente.DownloadFileCompleted
         Label3.Visible = True
+        ' A failed download gives the button back and says why.
+        Button1.Enabled = True
+        If e.Error IsNot Nothing Then Label3.Text = e.Error.Message
     End Sub
 
     Private Sub cliente_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles cliente.DownloadProgressChanged
@@ -100,7 +103,8 @@ exitFunction:
         ProgressBar1.Value = e.ProgressPercentage
         Label4.Text = e.ProgressPercentage.ToString() + " %"
         If e.ProgressPercentage = 100 Then
-            ' The button stays disabled from download start until progress reports 100.
+            ' The button stays disabled from download start until progress reports 100 or the
+            ' download ends.
             Button1.Enabled = True
             Label3.Text = "COMPLETE !!!"
         End If
@@ -123,6 +127,7 @@ exitFunction:
             cliente.DownloadFileAsync(New Uri(fullVideoLink), DesktopFolder() & "\video_youtube.flv")
         Catch ex As Exception
             MsgBox(ex.Message & " - " & ex.Source)
+            Button1.Enabled = True
         End Try
 
         cliente.Dispose()

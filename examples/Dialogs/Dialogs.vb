@@ -18,8 +18,6 @@ Module Dialogs
         Dim nome As String = If(args.Length > 0, args(0), "")
         Dim ficheiro As String = If(args.Length > 1, Path.GetFullPath(args(1)), Nothing)
         Directory.CreateDirectory(pasta)
-        ' The dialogs write to Windows paths (JTemplates saves "c:\imagem.jpg"): here that lands in pasta.
-        Environment.CurrentDirectory = pasta
         Dim form1 As New Form1
         form1.Show()
         Dim dlg As Form = Nothing
