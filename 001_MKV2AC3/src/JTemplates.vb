@@ -8,9 +8,8 @@ Public Class JTemplates
     Private Sub JTemplates_Load(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Read through memory, so the image file is not held open while the dialog shows it.
         If jobsM.pathImagem IsNot Nothing Then
-            CapsImagem.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(jobsM.pathImagem)))
+            CapsImagem.Image = lerImagem(jobsM.pathImagem)
         End If
 
         If language = "english" Then
@@ -89,7 +88,7 @@ Public Class JTemplates
         open.FilterIndex = 2
         open.RestoreDirectory = False
         If open.ShowDialog = Windows.Forms.DialogResult.OK Then
-            CapsImagem.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(open.FileName)))
+            CapsImagem.Image = lerImagem(open.FileName)
             ' Only exactly 720x576 is accepted. On a mismatch the preview goes back to the job's
             ' image, which jobsM.pathImagem keeps.
             If CapsImagem.Image.Width <> 720 Or CapsImagem.Image.Height <> 576 Then
@@ -102,7 +101,7 @@ Public Class JTemplates
                 "Erro Crítico", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, _
                 MessageBoxOptions.DefaultDesktopOnly)
                 End If
-                CapsImagem.Image = If(jobsM.pathImagem Is Nothing, Nothing, Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(jobsM.pathImagem))))
+                CapsImagem.Image = If(jobsM.pathImagem Is Nothing, Nothing, lerImagem(jobsM.pathImagem))
                 Exit Sub
             Else
                 ' The job points at a JPEG copy, not the chosen GIF, and every accepted image
@@ -117,6 +116,12 @@ Public Class JTemplates
         Update()
 
     End Sub
+    ''' <summary>
+    ''' Reads the image through memory, so its file is not held open while the dialog shows it.
+    ''' </summary>
+    Private Function lerImagem(ByVal ficheiro As String) As Image
+        Return Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ficheiro)))
+    End Function
     Public Sub New(ByVal lang As String, ByRef mainForm As Form1, ByVal op As Form1.jobsMenuStruct)
         jobsM = New Form1.jobsMenuStruct
         language = lang
