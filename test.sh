@@ -3,14 +3,14 @@
 set -e -o pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all ComSpec="$PWD/stubs/cmd" LANG=C.UTF-8
-for p in 001_MKV2AC3/tests/MKV2AC3.Tests.vbproj 002_TorsaVel/tests/TorsaVel.Tests.csproj \
+for p in MKV2AC3/tests/MKV2AC3.Tests.vbproj TorsaVel/tests/TorsaVel.Tests.csproj \
          examples/TorsaVelEvents/TorsaVelEvents.csproj examples/Dialogs/Dialogs.vbproj; do
   dotnet build "$p" -c Release -nologo -v:q
 done
-runner=001_MKV2AC3/tests/bin/Release/net48/xunit.console.exe
+runner=MKV2AC3/tests/bin/Release/net48/xunit.console.exe
 status=0
 # Without the right to raise a priority (CAP_SYS_NICE), as an ordinary user runs the program.
-for t in 001_MKV2AC3/tests/bin/Release/net48/MKV2AC3.Tests.dll 002_TorsaVel/tests/bin/Release/net48/TorsaVel.Tests.dll; do
+for t in MKV2AC3/tests/bin/Release/net48/MKV2AC3.Tests.dll TorsaVel/tests/bin/Release/net48/TorsaVel.Tests.dll; do
   xvfb-run -a setpriv --bounding-set -sys_nice mono "$runner" "$t" -parallel none -noshadow | tee -a /tmp/mkv2ac3-tests.$$ || status=1
 done
 # One closing line for all runs: "N passed, N failed".
