@@ -2,8 +2,9 @@ namespace TorsaVel
 {
     using System.Runtime.InteropServices;
 
-    // The four _IEllemexEvents handler delegates the sink helper uses that TorsaVel.2.cs lacks.
-    // Their shapes follow the _IEllemexEvents methods and the calls in _IEllemexEvents_SinkHelper.
+    // The four _IEllemexEvents handler delegates the sink helper uses that
+    // EllemexEventsAndMidlEnums.cs lacks. Their shapes follow the _IEllemexEvents methods and the
+    // calls in _IEllemexEvents_SinkHelper.
 
     [ComVisible(false)]
     public delegate void _IEllemexEvents_OnWaitCDEventHandler([In] [Out] ref ELLEMEX_WAITCD_TYPE WaitCD, [In] [Out] [MarshalAs(UnmanagedType.BStr)] ref string WaitCDLocalizedText);
