@@ -16,7 +16,7 @@ namespace TorsaVel
     /// </summary>
     [System.Runtime.InteropServices.ComImportAttribute()]
     [System.Runtime.InteropServices.GuidAttribute("F3FBC8E5-93A3-11D4-8217-A85459000000")]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(2)))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ComSourceInterfacesAttribute("TorsaVel._IEllemexEvents\0\0")]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class EllemexClass : IEllemex5, Ellemex, _IEllemexEvents_Event, IEllemex4, IEllemex3, IEllemex2, IEllemex {

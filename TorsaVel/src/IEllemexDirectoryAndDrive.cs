@@ -11,7 +11,7 @@ namespace TorsaVel {
     /// </summary>
     [ComImportAttribute()]
     [GuidAttribute("92C9EFDC-CDA1-4C52-9AEA-D1A89F7724AF")]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [DefaultMemberAttribute("Item")]
     public interface IEllemexDirectoryContainer : IEllemexDirectory {
         
@@ -24,7 +24,7 @@ namespace TorsaVel {
         /// DispId -4 is the standard COM DISPID_NEWENUM slot, and TypeLibFunc 1 hides it from
         /// browsers; keep both or late-bound enumeration stops working.
         /// </summary>
-        [TypeLibFuncAttribute(((short)(1)))]
+        [TypeLibFuncAttribute(TypeLibFuncFlags.FRestricted)]
         [DispIdAttribute(-4)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         [return: MarshalAsAttribute(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMar" +
@@ -75,7 +75,7 @@ namespace TorsaVel {
     
     [ComImportAttribute()]
     [GuidAttribute("78C2CA69-8076-4F10-84D0-2603EA3C2798")]
-    [TypeLibTypeAttribute(((short)(4176)))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IEllemexDirectoryEntry {
         
         [DispIdAttribute(1)]
@@ -155,7 +155,7 @@ namespace TorsaVel {
     
     [ComImportAttribute()]
     [GuidAttribute("35AE74CE-6BEA-4435-8A0E-458A78618A55")]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IEllemexDirectoryEntryContainer : IEllemexDirectoryEntry {
         
         /// <summary>
@@ -191,7 +191,7 @@ namespace TorsaVel {
     /// </summary>
     [ComImportAttribute()]
     [GuidAttribute("3F0F9F15-92CE-11D4-8215-08CB77000000")]
-    [TypeLibTypeAttribute(((short)(4176)))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IEllemexDrive {
         
         [DispIdAttribute(1)]

@@ -7,7 +7,7 @@ namespace TorsaVel {
   /// </summary>
   [System.Runtime.InteropServices.ComImport()]
   [System.Runtime.InteropServices.Guid("B57881C4-0629-42A9-85D5-68E9A12430E2")]
-  [System.Runtime.InteropServices.TypeLibType(((System.Runtime.InteropServices.TypeLibTypeFlags)(4160)))]
+  [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
   public interface IEllemexDrive2 : IEllemexDrive {
     
     /// <summary>

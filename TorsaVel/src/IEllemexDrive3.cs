@@ -11,7 +11,7 @@ namespace TorsaVel
     /// method.
     /// </summary>
     [Guid("88392318-CA6A-48D7-ADE8-ED3A3B0F2400")]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [ComImport]
     public interface IEllemexDrive3 : IEllemexDrive2
     {

@@ -11,7 +11,7 @@ namespace TorsaVel
 	/// </summary>
 	[ComImport]
 	[Guid("1D230ECA-ED5E-4A67-8F8B-F8DA11F079F2")]
-	[TypeLibType(4160)]
+	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	public interface IEllemexDrive5 : IEllemexDrive4
 	{
 		/// <summary>

@@ -8,7 +8,7 @@ namespace TorsaVel
     /// COM interface extending IEllemexDrive5; the method order here fixes the vtable slots, so
     /// members must not be reordered, inserted or removed.
     /// </summary>
-    [ComImport, Guid("31928EE4-8847-49FD-9CD6-2B3D6BD073D9"), TypeLibType((short) 0x1040)]
+    [ComImport, Guid("31928EE4-8847-49FD-9CD6-2B3D6BD073D9"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IEllemexDrive6 : IEllemexDrive5
     {
         /// <summary>

@@ -10,7 +10,7 @@ namespace TorsaVel
     /// Drive collection; DefaultMember makes Item the indexer, and IEnumerable lets foreach walk
     /// the drives.
     /// </summary>
-    [ComImport, Guid("3F0F9F13-92CE-11D4-8215-08CB77000000"), TypeLibType((short) 0x1040), DefaultMember("Item")]
+    [ComImport, Guid("3F0F9F13-92CE-11D4-8215-08CB77000000"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual), DefaultMember("Item")]
     public interface IEllemexDrives : IEnumerable
     {
         [return: MarshalAs(UnmanagedType.Interface)]
@@ -21,7 +21,7 @@ namespace TorsaVel
         /// dispatch id -4 is the standard id for a new enumerator.
         /// </summary>
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
-        [DispId(-4), TypeLibFunc((short) 1), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(-4), TypeLibFunc(TypeLibFuncFlags.FRestricted), MethodImpl(MethodImplOptions.InternalCall)]
         IEnumerator GetEnumerator();
     }
 }

@@ -4,7 +4,7 @@ namespace TorsaVel
     using System.Runtime.InteropServices;
     using System.Runtime.CompilerServices;
 
-    [ComImport, Guid("D631EDD3-FBE9-4121-B2F2-671BD92F1180"), TypeLibType((short) 0x1040)]
+    [ComImport, Guid("D631EDD3-FBE9-4121-B2F2-671BD92F1180"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IEllemexFSPartitionInfo
     {
         /// <summary>

@@ -4,7 +4,7 @@ namespace TorsaVel
     using System.Runtime.InteropServices;
     using System.Runtime.CompilerServices;
 
-    [ComImport, Guid("42271918-62C2-4D93-A632-7A044858B92C"), TypeLibType((short) 0x1040)]
+    [ComImport, Guid("42271918-62C2-4D93-A632-7A044858B92C"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IEllemexFileContent
     {
         /// <summary>

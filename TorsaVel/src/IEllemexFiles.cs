@@ -9,7 +9,7 @@ namespace TorsaVel {
     /// Dual, dispatchable collection (flags 0x1040). Item is the default member, so late-bound
     /// callers can index the collection directly.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("E1A46623-9FD3-11D4-824D-B0D52C000000")]
     [ComImport()]
     [DefaultMember("Item")]
@@ -21,7 +21,7 @@ namespace TorsaVel {
         /// method from type-library browsers.
         /// </summary>
         [DispId(-4)]
-        [TypeLibFunc(((short)(1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, " +
             "CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a" +
             "3a")]

@@ -9,7 +9,7 @@ namespace TorsaVel {
     /// Collection of folders with the same layout as the file collection: enumerator, default Item,
     /// Add, then Remove.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("E1A46627-9FD3-11D4-824D-B0D52C000000")]
     [ComImport()]
     [DefaultMember("Item")]
@@ -20,7 +20,7 @@ namespace TorsaVel {
         /// works.
         /// </summary>
         [DispId(-4)]
-        [TypeLibFunc(((short)(1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, " +
             "CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a" +
             "3a")]

@@ -9,7 +9,7 @@ namespace TorsaVel {
     /// Collection of freestyle tracks, with the same member order and DISPIDs as the other editable
     /// collections.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("B3C9B759-AAB9-41B1-BC6C-237C14142FAB")]
     [ComImport()]
     [DefaultMember("Item")]
@@ -20,7 +20,7 @@ namespace TorsaVel {
         /// flag.
         /// </summary>
         [DispId(-4)]
-        [TypeLibFunc(((short)(1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, " +
             "CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a" +
             "3a")]

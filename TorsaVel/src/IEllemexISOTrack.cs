@@ -7,7 +7,7 @@ namespace TorsaVel {
     /// Non-extensible dual interface. Each property declares its setter before its getter, and that
     /// order fixes the vtable slots.
     /// </summary>
-    [TypeLibType(((short)(4176)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("FEC5F6B1-A15A-11D4-8250-9C9E8B000000")]
     [ComImport()]
     public interface IEllemexISOTrack {

@@ -9,7 +9,7 @@ namespace TorsaVel {
     /// Read-only collection of integers. IEllemexSpeeds derives from it, so changes here affect
     /// that interface's layout too.
     /// </summary>
-    [TypeLibType(((short)(4176)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("C3D07891-CC93-4514-A99E-1EB79A443F56")]
     [ComImport()]
     [DefaultMember("Item")]
@@ -19,7 +19,7 @@ namespace TorsaVel {
         /// DISPID -4 enumerator; items arrive from the marshaler boxed as objects.
         /// </summary>
         [DispId(-4)]
-        [TypeLibFunc(((short)(1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, " +
             "CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a" +
             "3a")]

@@ -9,14 +9,14 @@ namespace TorsaVel {
     /// Editable collection of integer block positions. The items are plain ints, with no interface
     /// marshaling.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("77B17EA5-9E36-11D4-8244-2CFED9000000")]
     [ComImport()]
     [DefaultMember("Item")]
     public interface IEllemexRelativeIndexBlkPositions : System.Collections.IEnumerable {
 
         [DispId(-4)]
-        [TypeLibFunc(((short)(1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, " +
             "CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a" +
             "3a")]

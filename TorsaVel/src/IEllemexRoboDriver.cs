@@ -6,7 +6,7 @@ namespace TorsaVel {
     /// <summary>
     /// Read-only description of a disc-robot driver.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("37D3454C-D420-4031-9979-F4E7042D3B2F")]
     [ComImport()]
     public interface IEllemexRoboDriver {

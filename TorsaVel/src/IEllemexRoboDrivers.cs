@@ -9,14 +9,14 @@ namespace TorsaVel {
     /// Read-only collection of robot drivers. It is the only collection shown here with a Count
     /// property.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("8E4DFC7F-7697-478C-B3DF-8299B8642501")]
     [ComImport()]
     [DefaultMember("Item")]
     public interface IEllemexRoboDrivers : System.Collections.IEnumerable {
 
         [DispId(-4)]
-        [TypeLibFunc(((short)(1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, " +
             "CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a" +
             "3a")]

@@ -6,7 +6,7 @@ namespace TorsaVel {
     /// <summary>
     /// Read-only track information. Declaration order follows the vtable and must not change.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("82122A91-959C-11D4-821E-2A4052000000")]
     [ComImport()]
     public interface IEllemexTrack {

@@ -8,7 +8,7 @@ namespace TorsaVel {
     /// <summary>
     /// Read-only collection of tracks: there is no Add or Remove.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("C50612C1-9598-11D4-821E-2A4052000000")]
     [ComImport()]
     [DefaultMember("Item")]
@@ -18,7 +18,7 @@ namespace TorsaVel {
         /// DISPID -4 enumerator, marshaled from IEnumVARIANT.
         /// </summary>
         [DispId(-4)]
-        [TypeLibFunc(((short)(1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, " +
             "CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a" +
             "3a")]

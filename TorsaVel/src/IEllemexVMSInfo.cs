@@ -8,14 +8,14 @@ namespace TorsaVel {
     /// <summary>
     /// Read-only collection whose items are EllemexVMSSession objects.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("DDF6F811-05AB-48AE-9404-0F65C74A563E")]
     [ComImport()]
     [DefaultMember("Item")]
     public interface IEllemexVMSInfo : System.Collections.IEnumerable {
 
         [DispId(-4)]
-        [TypeLibFunc(((short)(1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, " +
             "CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a" +
             "3a")]

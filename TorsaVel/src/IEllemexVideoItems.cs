@@ -9,14 +9,14 @@ namespace TorsaVel {
     /// Editable collection of video items, using the same DISPIDs as the file and folder
     /// collections.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("91ACD763-9A4C-11D4-8235-86C3F4000000")]
     [ComImport()]
     [DefaultMember("Item")]
     public interface IEllemexVideoItems : System.Collections.IEnumerable {
 
         [DispId(-4)]
-        [TypeLibFunc(((short)(1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, " +
             "CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a" +
             "3a")]
