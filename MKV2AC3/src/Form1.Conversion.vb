@@ -950,11 +950,11 @@ L0:
 
         For i = 0 To ListBox1.Items.Count - 1
 
-            CType(MediaDet, DexterLib.IMediaDet).Filename = ListBox1.Items(i)
+            MediaDet.Filename = ListBox1.Items(i)
 
-            CType(MediaDet, DexterLib.IMediaDet).CurrentStream = 0
+            MediaDet.CurrentStream = 0
 
-            Duration = CType(MediaDet, DexterLib.IMediaDet).StreamLength
+            Duration = MediaDet.StreamLength
 
             AudioDuration = AudioDuration + Duration
 

@@ -365,8 +365,7 @@ Partial Public Class Form1
     Public Sub TreeNode_SetStateImageIndex(ByVal node As TreeNode, ByVal index As Integer)
         Dim tvi As New TVITEM()
         tvi.hItem = node.Handle
-        ' 8 is TVIF_STATE, so only state and stateMask are applied to the item.
-        tvi.mask = 8
+        tvi.mask = TVIF_STATE
         tvi.stateMask = TVIS_STATEIMAGEMASK
         ' The state image index lives in bits 12 to 15 of the item state, the part
         ' TVIS_STATEIMAGEMASK selects, so only 0 to 15 fit. Index 2 becomes &H2000.
@@ -627,7 +626,7 @@ Partial Public Class Form1
         ' letter case.
         For i = 0 To 1000
             Try
-                FileExtension = Path.GetExtension(CType(e.Data.GetData(DataFormats.FileDrop), Array).GetValue(i).ToString()).ToString.ToLower
+                FileExtension = Path.GetExtension(CType(e.Data.GetData(DataFormats.FileDrop), Array).GetValue(i).ToString()).ToLower
                 If e.Data.GetDataPresent(DataFormats.FileDrop) And FileExtension = ".mkv" Then
                     e.Effect = DragDropEffects.Copy
                 End If
@@ -649,7 +648,7 @@ Partial Public Class Form1
         For i = 0 To 1000
             Try
                 file = Path.GetFullPath(CType(e.Data.GetData(DataFormats.FileDrop), Array).GetValue(i).ToString())
-                FileExtension = Path.GetExtension(CType(e.Data.GetData(DataFormats.FileDrop), Array).GetValue(i).ToString()).ToString.ToLower
+                FileExtension = Path.GetExtension(CType(e.Data.GetData(DataFormats.FileDrop), Array).GetValue(i).ToString()).ToLower
                 If FileExtension = ".mkv" Then
                     ListBox1.Items.Add(file)
                     ' The array grows with Preserve before mediaInfoAC3 fills the new entry, which

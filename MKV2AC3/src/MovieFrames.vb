@@ -240,8 +240,7 @@ Public Class MovieFrames
         Marshal.Copy(New IntPtr(plTemp), lpBMIH, 0, lpBMIH.Length)
         Marshal.FreeHGlobal(pTemp)
 
-        ' 19778 is &H4D42, the same value as BMP_MAGIC_COOKIE.
-        bfh.bfType = 19778
+        bfh.bfType = BMP_MAGIC_COOKIE
         bfh.bfSize = (55 + bih.biSizeImage)
         bfh.bfReserved1 = 0
         bfh.bfReserved2 = 0

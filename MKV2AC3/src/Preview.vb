@@ -100,13 +100,12 @@ Public Class Preview
         Me.HScrollBar1.Maximum = CInt(vScrool.Duration) + Me.HScrollBar1.LargeChange - 1
         pVW.AutoShow = -1
         pVW.AutoShow = -1 'essential
-        ' Same value as WS_CLIPCHILDREN Or WS_CLIPSIBLINGS.
-        pVW.WindowStyle = &H6000000
+        pVW.WindowStyle = WS_CLIPCHILDREN Or WS_CLIPSIBLINGS
         pVW.Left = 0
-        pVW.Width = CInt(CLng(Me.Width))
+        pVW.Width = Me.Width
         pVW.Top = 0
         ' Leaves room for the scroll bar plus 50 pixels, so a 400-pixel-tall form gives 328.
-        pVW.Height = CInt(CLng(Me.Height - HScrollBar1.Height - 50))
+        pVW.Height = Me.Height - HScrollBar1.Height - 50
         pVW.Owner = Me.Handle.ToInt32
         pVW.Visible = -1
 
