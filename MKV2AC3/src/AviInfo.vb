@@ -87,9 +87,8 @@ Module AviInfo
         ' in the invariant culture whatever the machine's culture is. Stripping ".000" leaves
         ' "25.000" as "25".
         frameRateS = Replace(MediaInfoDll.Get_(StreamKind.Video, 0, "FrameRate", InfoKind.Text, InfoKind.Name), ".000", "")
-        Dim fr As Boolean
         ' If parsing fails, frameRate is 0.
-        fr = Double.TryParse(frameRateS, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, frameRate)
+        Double.TryParse(frameRateS, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, frameRate)
         ' These two lines would restore "23.976" and "29.970" had they been read as thousands.
         If frameRate = 23976 Then frameRate = 23.976
         If frameRate = 29970 Then frameRate = 29.97

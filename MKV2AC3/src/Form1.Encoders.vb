@@ -379,9 +379,7 @@ Partial Public Class Form1
         ret = True
         FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
         Dim result As DialogResult
-        Dim infodlg As String = ""
-        infodlg = lang.langArr(38)
-        FolderBrowserDialog1.Description = infodlg
+        FolderBrowserDialog1.Description = lang.langArr(38)
         FolderBrowserDialog1.RootFolder = Environment.SpecialFolder.MyComputer
         FolderBrowserDialog1.SelectedPath = TextBox1.Text
         result = FolderBrowserDialog1.ShowDialog()
@@ -456,10 +454,8 @@ Partial Public Class Form1
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         On Error Resume Next
         Dim openFileDialog2 As New OpenFileDialog()
-        Dim strings As String = ""
 
-        strings = lang.langArr(40)
-        openFileDialog2.Title = strings
+        openFileDialog2.Title = lang.langArr(40)
         openFileDialog2.Filter = "eac3to (eac3to.exe)|eac3to.exe"
         openFileDialog2.FilterIndex = 0
         openFileDialog2.RestoreDirectory = False

@@ -305,13 +305,10 @@ corrigeDAR:
         On Error Resume Next
         Dim extensoes As String = ("Video (MKV)|*.MKV;*.mkv")
         Dim firstFile As String = ""
-        Dim Title As String
         Dim oldTitle As String = ""
         Dim ok As Boolean = False
-        Title = ""
-        Title = lang.langArr(37)
         Dim ofd As New OpenFileDialog()
-        ofd.Title = Title
+        ofd.Title = lang.langArr(37)
         ofd.Filter = extensoes
         ofd.FilterIndex = 2
         ofd.RestoreDirectory = False
