@@ -187,23 +187,23 @@ Partial Public Class Form1
     Private Function MultiAAC() As String
         Dim AftenArgs, AftenStr, WaviStr, dolbyStr, nomeAC3temp, nomeAC3temp2, wavi As String
         Dim gain As String = "0"
-        Dim frames As String = "normalize()"
-        Dim video As String
+        Dim normalizar As String = "normalize()"
+        Dim wav As String
         Dim scripta As String
-        Dim aftenCom As String
-        Dim avsplugin As String
+        Dim plugins As String
+        Dim modelo As String
 
-        video = GetDosPath(WorkingPath + "audio_" + trackMKV + ".wav")
+        wav = GetDosPath(WorkingPath + "audio_" + trackMKV + ".wav")
         scripta = ""
 
-        avsplugin = Me.mapAAC.Text
-        aftenCom = "LoadPlugin(""" + startupfolder + "plugins\AudioLimiter.dll"")" + vbNewLine
+        modelo = Me.mapAAC.Text
+        plugins = "LoadPlugin(""" + startupfolder + "plugins\AudioLimiter.dll"")" + vbNewLine
 
         ' These replace placeholders in the mapAAC template. #NORM# always becomes normalize(),
         ' whether or not AC3Gain is checked.
-        avsplugin = Replace(avsplugin, "#PLUGINS#", aftenCom, 1, -1)
-        avsplugin = Replace(avsplugin, "#VIDEOFILE#", """" + video + """", 1, -1)
-        avsplugin = Replace(avsplugin, "#TEMPO#", "", 1, -1)
+        modelo = Replace(modelo, "#PLUGINS#", plugins, 1, -1)
+        modelo = Replace(modelo, "#VIDEOFILE#", """" + wav + """", 1, -1)
+        modelo = Replace(modelo, "#TEMPO#", "", 1, -1)
 
         AftenStr = ""
 
@@ -241,9 +241,9 @@ Partial Public Class Form1
 
         End If
 
-        avsplugin = Replace(avsplugin, "#NORM#", frames, 1, -1)
+        modelo = Replace(modelo, "#NORM#", normalizar, 1, -1)
         ' The gain block follows the source, so it works on the decoded audio.
-        avsplugin = Replace(avsplugin, "#FUNCAO#", scripta, 1, -1)
+        modelo = Replace(modelo, "#FUNCAO#", scripta, 1, -1)
         scripta = ""
 
 
@@ -254,7 +254,7 @@ Partial Public Class Form1
         scripta = scripta + "LoadPlugin(""" + startupfolder + "plugins\soxfilter.dll"")" + vbNewLine
 
 
-        scripta = scripta + avsplugin
+        scripta = scripta + modelo
 
         Try
             ' ISO-8859-1 writes one byte per character. Characters outside Latin-1 are written as
@@ -655,8 +655,8 @@ Partial Public Class Form1
     Private Function FileSize(ByVal f As String) As Long
         On Error GoTo L0
 
-        Dim length As New System.IO.FileInfo(f)
-        Return length.Length
+        Dim ficheiro As New System.IO.FileInfo(f)
+        Return ficheiro.Length
 
 L0:
         Return 0

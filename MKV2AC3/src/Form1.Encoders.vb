@@ -11,15 +11,15 @@ Partial Public Class Form1
     ''' </summary>
     Private Function eac3to(ByVal inx As Integer, ByVal audioin As String, ByVal tipo As String) As String
         Dim _erro As Boolean = False
-        Dim dtsOutput As String = audioin
+        Dim ac3Output As String = audioin
 
         Call DelegateRelatorio(lang.langArr(59) & " " & tipo & " " & lang.langArr(60), True)
         processo.programa = GetDosPath(caminhoEac3to)
         ' When GetDosPath finds no short path it returns the full one, which is quoted so spaces in
         ' it survive the command line. The output paths below are quoted as they are built.
-        Dim dtsFile As String = GetDosPath(ListBox1.Items(inx))
-        If (dtsFile = ListBox1.Items(inx)) Then
-            dtsFile = """"c & ListBox1.Items(inx) & """"c
+        Dim filme As String = GetDosPath(ListBox1.Items(inx))
+        If (filme = ListBox1.Items(inx)) Then
+            filme = """"c & ListBox1.Items(inx) & """"c
         End If
         ' Values from 320 to 640 are kept; empty, non-numeric or out-of-range text leaves 448.
         ' "512" gives 512, "160" gives 448.
@@ -42,9 +42,9 @@ Partial Public Class Form1
         If sourceDTS Or sourceAC3 Then
 
             If AC3Gain.Checked = True Then
-                processo.args = dtsFile & " " & trackMKV & ":" & """" & WorkingPath & "dolby_ac3_" & trackMKV & ".ac3" & """ " & "-" & bitrate.ToString & " " & "-down6" & " -normalize"
+                processo.args = filme & " " & trackMKV & ":" & """" & WorkingPath & "dolby_ac3_" & trackMKV & ".ac3" & """ " & "-" & bitrate.ToString & " " & "-down6" & " -normalize"
             Else
-                processo.args = dtsFile & " " & trackMKV & ":" & """" & WorkingPath & "dolby_ac3_" & trackMKV & ".ac3" & """ " & "-" & bitrate.ToString & " " & "-down6"
+                processo.args = filme & " " & trackMKV & ":" & """" & WorkingPath & "dolby_ac3_" & trackMKV & ".ac3" & """ " & "-" & bitrate.ToString & " " & "-down6"
             End If
 
         Else
@@ -59,8 +59,8 @@ Partial Public Class Form1
 
         processo.hide = True
         startProcess(processo, False)
-        dtsOutput = GetDosPath(WorkingPath & "dolby_ac3_" & trackMKV & ".ac3")
-        If dtsOutput = "" Then dtsOutput = WorkingPath & "dolby_ac3_" & trackMKV & ".ac3"
+        ac3Output = GetDosPath(WorkingPath & "dolby_ac3_" & trackMKV & ".ac3")
+        If ac3Output = "" Then ac3Output = WorkingPath & "dolby_ac3_" & trackMKV & ".ac3"
         ' Cleanup runs before the existence check, so temporary files are removed on failure as
         ' well.
         deleteTmp("*.txt")
@@ -68,7 +68,7 @@ Partial Public Class Form1
         deleteTmp("*.ffas0cache")
 
 
-        If File.Exists(dtsOutput) Then
+        If File.Exists(ac3Output) Then
             _erro = False
             Call DelegateRelatorio(lang.langArr(52), False)
         Else
@@ -77,7 +77,7 @@ Partial Public Class Form1
         End If
         ' The path is returned whether or not the file was created, so callers must check it
         ' themselves.
-        Return dtsOutput
+        Return ac3Output
     End Function
 
 
@@ -213,10 +213,10 @@ Partial Public Class Form1
         Dim cmd3 As String
         Dim cmd As String
         Dim cmd2 As String
-        Dim dtsOutput As String
+        Dim ac3Output As String
         Dim strb As String = ""
         Dim bitrate As String
-        dtsOutput = aac3
+        ac3Output = aac3
         strb = strb & "#" & lang.langArr(1) & vbCrLf & vbCrLf
         strb = strb & "LoadPlugin(""" & startupfolder & "plugins\NicAudio.dll"")" & vbCrLf
         strb = strb & "LoadPlugin(""" & startupfolder & "plugins\AudioLimiter.dll"")" & vbCrLf
@@ -292,10 +292,10 @@ Partial Public Class Form1
 
         AudioProcess(processo)
         Call DelegateRelatorio(lang.langArr(63), False)
-        dtsOutput = GetDosPath(WorkingPath & "audio_norm_" & trackMKV & ".ac3")
-        If dtsOutput = "" Then dtsOutput = WorkingPath & "audio_norm_" & trackMKV & ".ac3"
+        ac3Output = GetDosPath(WorkingPath & "audio_norm_" & trackMKV & ".ac3")
+        If ac3Output = "" Then ac3Output = WorkingPath & "audio_norm_" & trackMKV & ".ac3"
         ' No existence check is made here. The path is returned even if norm.bat produced nothing.
-        Return dtsOutput
+        Return ac3Output
     End Function
 
     Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -491,23 +491,23 @@ Partial Public Class Form1
 
     Private Sub TreeView1_AfterCheck(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterCheck
         On Error Resume Next
-        Dim xxx As Integer
+        Dim inx As Integer
         ' A track node sits two levels below its file node: file, then a group named "Audio" or
         ' another group, then the track. The file node's index picks the audioTipo entry, and the
         ' track node's index picks the entry inside it. Any group not named "Audio" is taken as
         ' the subtitle list.
-        xxx = e.Node.Parent.Parent.Index
+        inx = e.Node.Parent.Parent.Index
         If e.Node.Parent.Name = "Audio" Then
             If e.Node.Checked Then
-                audioTipo(xxx).faixasA(e.Node.Index).enabled = True
+                audioTipo(inx).faixasA(e.Node.Index).enabled = True
             Else
-                audioTipo(xxx).faixasA(e.Node.Index).enabled = False
+                audioTipo(inx).faixasA(e.Node.Index).enabled = False
             End If
         Else
             If e.Node.Checked Then
-                audioTipo(xxx).faixasLegendas(e.Node.Index).enabled = True
+                audioTipo(inx).faixasLegendas(e.Node.Index).enabled = True
             Else
-                audioTipo(xxx).faixasLegendas(e.Node.Index).enabled = False
+                audioTipo(inx).faixasLegendas(e.Node.Index).enabled = False
             End If
         End If
     End Sub

@@ -21,8 +21,8 @@ Partial Public Class Form1
     Private Sub mediaInfoAC3(item As String, inx As Integer)
         On Error GoTo ErroMediaInfo
 
-        Dim Codec, audioBitrate, tipo, fileExtension As String
-        Dim X As Integer
+        Dim audioBitrate, tipo, fileExtension As String
+        Dim totalCanais As Integer
         Dim n As Integer
         Dim aInfo As MediaInfo
         Dim videoInfo As String = ""
@@ -85,12 +85,12 @@ Partial Public Class Form1
         ' does not run.
         ReDim Me.faixasLegendas(audioTipo(inx).totalLegendas - 1)
 
-        Dim z As String
+        Dim codecLegenda As String
 
         For n = 0 To audioTipo(inx).totalLegendas - 1
             faixasLegendas(n).id = aInfo.Get_(StreamKind.Text, n, "ID", InfoKind.Text, InfoKind.Name)
-            z = aInfo.Get_(StreamKind.Text, n, "Codec", InfoKind.Text, InfoKind.Name)
-            Select Case z
+            codecLegenda = aInfo.Get_(StreamKind.Text, n, "Codec", InfoKind.Text, InfoKind.Name)
+            Select Case codecLegenda
                 Case "S_TEXT/ASS"
                     faixasLegendas(n).codec = "ASS"
                 Case "S_TEXT/SRT", "S_TEXT/UTF8"
@@ -164,13 +164,11 @@ Partial Public Class Form1
 
                 realAudioB = audioBitrate
 
-                Codec = aInfo.Get_(StreamKind.Audio, n, "Channel(s)", InfoKind.Text, InfoKind.Name)
-
                 ' Channel mapping: 5 or more becomes "6ch", 1 becomes "1ch" and sets monoSource,
                 ' and anything else, including 0, becomes "2ch". A non-numeric value fails the
                 ' Integer conversion.
-                X = aInfo.Get_(StreamKind.Audio, n, "Channel(s)", InfoKind.Text, InfoKind.Name)
-                Select Case X
+                totalCanais = aInfo.Get_(StreamKind.Audio, n, "Channel(s)", InfoKind.Text, InfoKind.Name)
+                Select Case totalCanais
                     Case Is >= 5
                         canaisAC3 = "6ch"
                     Case 1
@@ -180,16 +178,16 @@ Partial Public Class Form1
                         canaisAC3 = "2ch"
                 End Select
 
-                Dim z1 As String = aInfo.Get_(StreamKind.Audio, n, "Language/String", InfoKind.Text, InfoKind.Name)
+                Dim linguagem As String = aInfo.Get_(StreamKind.Audio, n, "Language/String", InfoKind.Text, InfoKind.Name)
                 If aInfo.Get_(StreamKind.Audio, n, "Language", InfoKind.Text, InfoKind.Name) = "" Then
                     faixasAudio(n).languageCode = "eng"
                 Else
                     faixasAudio(n).languageCode = aInfo.Get_(StreamKind.Audio, n, "Language", InfoKind.Text, InfoKind.Name)
                 End If
 
-                Dim z2 As String = aInfo.Get_(StreamKind.Audio, n, "Title", InfoKind.Text, InfoKind.Name)
-                If z2 = "" Then z2 = lang.langArr(64)
-                If z1 = "" Then z1 = lang.langArr(64)
+                Dim titulo As String = aInfo.Get_(StreamKind.Audio, n, "Title", InfoKind.Text, InfoKind.Name)
+                If titulo = "" Then titulo = lang.langArr(64)
+                If linguagem = "" Then linguagem = lang.langArr(64)
 
                 trackMKV = aInfo.Get_(StreamKind.Audio, n, "ID", InfoKind.Text, InfoKind.Name)
 
@@ -207,15 +205,15 @@ Partial Public Class Form1
                 faixasAudio(n).format = tipo
                 faixasAudio(n).bitrate = audioBitrate
                 faixasAudio(n).channels = canaisAC3
-                faixasAudio(n).audioTotalCanais = X
-                faixasAudio(n).title = z2
-                faixasAudio(n).language = z1
+                faixasAudio(n).audioTotalCanais = totalCanais
+                faixasAudio(n).title = titulo
+                faixasAudio(n).language = linguagem
                 faixasAudio(n).enabled = True
                 ' These are reassigned on every pass, so after the loop audioTotalCanais holds the
                 ' last track's channel count.
                 audioTipo(inx).totalStreams = totalStreamsAudio
                 audioTipo(inx).faixasA = faixasAudio
-                audioTotalCanais = X
+                audioTotalCanais = totalCanais
             Next
 
         ElseIf totalStreamsAudio = 1 Then
@@ -263,9 +261,9 @@ Partial Public Class Form1
 
             realAudioB = audioBitrate
 
-            X = aInfo.Get_(StreamKind.Audio, 0, "Channel(s)", InfoKind.Text, InfoKind.Name)
+            totalCanais = aInfo.Get_(StreamKind.Audio, 0, "Channel(s)", InfoKind.Text, InfoKind.Name)
 
-            Select Case X
+            Select Case totalCanais
                 Case Is >= 5
                     canaisAC3 = "6ch"
                 Case 1
@@ -287,8 +285,8 @@ Partial Public Class Form1
             audioTipo(inx).track = trackMKV
             audioTipo(inx).totalStreams = totalStreamsAudio
             audioTipo(inx).canais = canaisAC3
-            audioTipo(inx).audioTotalCanais = X
-            audioTotalCanais = X
+            audioTipo(inx).audioTotalCanais = totalCanais
+            audioTotalCanais = totalCanais
         End If
 
         aInfo.Close()

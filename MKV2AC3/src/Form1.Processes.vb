@@ -429,7 +429,6 @@ L0:
 
         Dim size As Long
 
-        Dim MP3Player_text As New Double
         Dim fs As FileStream
         Dim r As BinaryReader
         fs = New FileStream(mp3, FileMode.Open)

@@ -198,7 +198,7 @@ Partial Public Class Form1
         Dim normSel As Integer
         Dim method As Integer
         Dim multicore As Integer
-        Dim avsDVD As Integer
+        Dim keepOriginals As Integer
         Dim keepTemps As Integer
         Dim bitrate As String
         '  GENERAL
@@ -242,9 +242,9 @@ Partial Public Class Form1
                 normSel = 3
         End Select
         If keepOriginal.Checked Then
-            avsDVD = 1
+            keepOriginals = 1
         Else
-            avsDVD = 0
+            keepOriginals = 0
         End If
         Try
             ' CreateSubKey opens the key if it exists or creates it, giving a writable key on
@@ -258,7 +258,7 @@ Partial Public Class Form1
             key.SetValue("norm_value", normSel, Microsoft.Win32.RegistryValueKind.DWord)
             key.SetValue("multicore", multicore, Microsoft.Win32.RegistryValueKind.DWord)
             key.SetValue("temporaries", keepTemps, Microsoft.Win32.RegistryValueKind.DWord)
-            key.SetValue("keepOriginalStreams", avsDVD, Microsoft.Win32.RegistryValueKind.DWord)
+            key.SetValue("keepOriginalStreams", keepOriginals, Microsoft.Win32.RegistryValueKind.DWord)
             key.SetValue("eac3to", eac3toPath.Text, Microsoft.Win32.RegistryValueKind.String)
             key.SetValue("workingFolder", TextBox1.Text, Microsoft.Win32.RegistryValueKind.String)
         Catch ex As Exception

@@ -18,23 +18,18 @@ Partial Public Class Form1
         On Error Resume Next
 
         Dim x As Int32
-        Dim TamanhoAudio As String
-        Dim formatoAudio As String = ""
-        Dim isoAudio As String = ""
+        Dim codecAudio As String
         Dim FPS As String = ""
         Dim frame As String = ""
         Dim Resolution As String
         Dim Duration As String
 
         calcularBitrate = False
-        TamanhoAudio = AudioCodec
+        codecAudio = AudioCodec
 
 
         ' The first call stores the codec in tipoAudio1. Every later call overwrites tipoAudio2.
-        If tipoAudio1 = "" Then tipoAudio1 = TamanhoAudio Else tipoAudio2 = TamanhoAudio
-
-        formatoAudio = actualFrames
-        isoAudio = formatoAudio
+        If tipoAudio1 = "" Then tipoAudio1 = codecAudio Else tipoAudio2 = codecAudio
 
         Resolution = AviInfo.movieWidth.ToString + "x" + AviInfo.movieHeight.ToString
         FPS = AviInfo.frameRate.ToString + " FPS"
@@ -150,7 +145,7 @@ Partial Public Class Form1
 
             Next
         Else
-            TreeView1.Nodes(TreeView1.GetNodeCount(False) - 1).Nodes("Audio").Nodes.Add("1", lang.langArr(68) + " : " + TamanhoAudio, 2)
+            TreeView1.Nodes(TreeView1.GetNodeCount(False) - 1).Nodes("Audio").Nodes.Add("1", lang.langArr(68) + " : " + codecAudio, 2)
             TreeView1.Nodes(TreeView1.GetNodeCount(False) - 1).Nodes("Audio").Nodes.Add("2", "Rate : " + AudioRat + " Hz", 2)
             TreeView1.Nodes(TreeView1.GetNodeCount(False) - 1).Nodes("Audio").Nodes.Add("3", lang.langArr(69) + " : " + audioTotalCanais.ToString + "ch", 2)
             TreeView1.Nodes(TreeView1.GetNodeCount(False) - 1).Nodes("Audio").Nodes.Add("4", "Bitrate : " + realAudioB, 2)
