@@ -48,25 +48,25 @@ namespace TorsaVel
         /// through the ref argument; with no handler the engine's own initial value is what it
         /// receives.
         /// </summary>
-        public void OnAutoInsert(ref ELLEMEX_RESPONSE a)
+        public void OnAutoInsert(ref ELLEMEX_RESPONSE Response)
         {
             if (this.m_OnAutoInsertDelegate != null)
             {
-                this.m_OnAutoInsertDelegate(ref a);
+                this.m_OnAutoInsertDelegate(ref Response);
             }
         }
-        public void OnDisconnectRestart(ref ELLEMEX_RESPONSE a)
+        public void OnDisconnectRestart(ref ELLEMEX_RESPONSE Response)
         {
             if (this.m_OnDisconnectRestartDelegate != null)
             {
-                this.m_OnDisconnectRestartDelegate(ref a);
+                this.m_OnDisconnectRestartDelegate(ref Response);
             }
         }
-        public void OnDisconnect(ref ELLEMEX_RESPONSE a)
+        public void OnDisconnect(ref ELLEMEX_RESPONSE Response)
         {
             if (this.m_OnDisconnectDelegate != null)
             {
-                this.m_OnDisconnectDelegate(ref a);
+                this.m_OnDisconnectDelegate(ref Response);
             }
         }
         public void OnAutoInsertRestart()
@@ -83,32 +83,32 @@ namespace TorsaVel
                 this.m_OnRestartDelegate();
             }
         }
-        public void OnSettingsRestart(ref ELLEMEX_RESPONSE a)
+        public void OnSettingsRestart(ref ELLEMEX_RESPONSE Response)
         {
             if (this.m_OnSettingsRestartDelegate != null)
             {
-                this.m_OnSettingsRestartDelegate(ref a);
+                this.m_OnSettingsRestartDelegate(ref Response);
             }
         }
-        public void OnOverburn(ref ELLEMEX_RESPONSE a)
+        public void OnOverburn(ref ELLEMEX_RESPONSE Response)
         {
             if (this.m_OnOverburnDelegate != null)
             {
-                this.m_OnOverburnDelegate(ref a);
+                this.m_OnOverburnDelegate(ref Response);
             }
         }
-        public void OnCopyQualityLoss(ref ELLEMEX_RESPONSE a)
+        public void OnCopyQualityLoss(ref ELLEMEX_RESPONSE Response)
         {
             if (this.m_OnCopyQualityLossDelegate != null)
             {
-                this.m_OnCopyQualityLossDelegate(ref a);
+                this.m_OnCopyQualityLossDelegate(ref Response);
             }
         }
-        public void OnCopyFullRisk(ref ELLEMEX_RESPONSE a)
+        public void OnCopyFullRisk(ref ELLEMEX_RESPONSE Response)
         {
             if (this.m_OnCopyFullRiskDelegate != null)
             {
-                this.m_OnCopyFullRiskDelegate(ref a);
+                this.m_OnCopyFullRiskDelegate(ref Response);
             }
         }
         public void OnNoTrackFound()
@@ -129,11 +129,11 @@ namespace TorsaVel
         /// Both arguments are ref, so a handler may replace the wait type or the string and the
         /// engine sees the new values after the call returns.
         /// </summary>
-        public void OnWaitCD(ref ELLEMEX_WAITCD_TYPE a, ref string b)
+        public void OnWaitCD(ref ELLEMEX_WAITCD_TYPE WaitCD, ref string WaitCDLocalizedText)
         {
             if (this.m_OnWaitCDDelegate != null)
             {
-                this.m_OnWaitCDDelegate(ref a, ref b);
+                this.m_OnWaitCDDelegate(ref WaitCD, ref WaitCDLocalizedText);
             }
         }
         public void OnWaitCDReminder()
@@ -154,65 +154,65 @@ namespace TorsaVel
         /// The problem description and the response are separate ref arguments; a handler usually
         /// reads the first and sets the second.
         /// </summary>
-        public void OnAudioProblems(ref ELLEMEX_AUDIO_PROBLEMS a, ref ELLEMEX_RESPONSE b)
+        public void OnAudioProblems(ref ELLEMEX_AUDIO_PROBLEMS AudioProblems, ref ELLEMEX_RESPONSE Response)
         {
             if (this.m_OnAudioProblemsDelegate != null)
             {
-                this.m_OnAudioProblemsDelegate(ref a, ref b);
+                this.m_OnAudioProblemsDelegate(ref AudioProblems, ref Response);
             }
         }
-        public void OnFileSelImage(ref string a)
+        public void OnFileSelImage(ref string Filename)
         {
             if (this.m_OnFileSelImageDelegate != null)
             {
-                this.m_OnFileSelImageDelegate(ref a);
+                this.m_OnFileSelImageDelegate(ref Filename);
             }
         }
-        public void OnNonEmptyCDRW(ref ELLEMEX_RESPONSE a)
+        public void OnNonEmptyCDRW(ref ELLEMEX_RESPONSE Response)
         {
             if (this.m_OnNonEmptyCDRWDelegate != null)
             {
-                this.m_OnNonEmptyCDRWDelegate(ref a);
+                this.m_OnNonEmptyCDRWDelegate(ref Response);
             }
         }
         /// <summary>
         /// All four media arguments are ref and pass straight through, so handlers must treat each
         /// as both input and output.
         /// </summary>
-        public void OnWaitCDMediaInfo(ref ELLEMEX_MEDIA_TYPE a, ref string b, ref ELLEMEX_MEDIA_TYPE c, ref string d)
+        public void OnWaitCDMediaInfo(ref ELLEMEX_MEDIA_TYPE LastDetectedMedia, ref string LastDetectedMediaName, ref ELLEMEX_MEDIA_TYPE RequestedMedia, ref string RequestedMediaName)
         {
             if (this.m_OnWaitCDMediaInfoDelegate != null)
             {
-                this.m_OnWaitCDMediaInfoDelegate(ref a, ref b, ref c, ref d);
+                this.m_OnWaitCDMediaInfoDelegate(ref LastDetectedMedia, ref LastDetectedMediaName, ref RequestedMedia, ref RequestedMediaName);
             }
         }
         /// <summary>
         /// Pure notification: nothing is passed back, so no result can be returned to the engine
         /// here.
         /// </summary>
-        public void OnDriveStatusChanged(int a, int b, ELLEMEX_DRIVECHANGE_RESULT c)
+        public void OnDriveStatusChanged(int hostID, int targetID, ELLEMEX_DRIVECHANGE_RESULT driveStatus)
         {
             if (this.m_OnDriveStatusChangedDelegate != null)
             {
-                this.m_OnDriveStatusChangedDelegate(a, b, c);
+                this.m_OnDriveStatusChangedDelegate(hostID, targetID, driveStatus);
             }
         }
         /// <summary>
         /// The overburn details arrive as an object passed by value; only the response is ref, so
         /// the answer must be written to it.
         /// </summary>
-        public void OnOverburn2(EllemexOverburnInfo a, ref ELLEMEX_RESPONSE b)
+        public void OnOverburn2(EllemexOverburnInfo pOverburnInfo, ref ELLEMEX_RESPONSE Response)
         {
             if (this.m_OnOverburn2Delegate != null)
             {
-                this.m_OnOverburn2Delegate(a, ref b);
+                this.m_OnOverburn2Delegate(pOverburnInfo, ref Response);
             }
         }
-        public void OnDlgMessageBox(EllemexDlgMessageBox a, ref ELLEMEX_RESPONSE b)
+        public void OnDlgMessageBox(EllemexDlgMessageBox pDlgMessageBox, ref ELLEMEX_RESPONSE Response)
         {
             if (this.m_OnDlgMessageBoxDelegate != null)
             {
-                this.m_OnDlgMessageBoxDelegate(a, ref b);
+                this.m_OnDlgMessageBoxDelegate(pDlgMessageBox, ref Response);
             }
         }
         /// <summary>
@@ -220,37 +220,37 @@ namespace TorsaVel
         /// handler must assign it and the engine's incoming value is never seen by managed code.
         /// With no handler, the incoming value stays unchanged.
         /// </summary>
-        public void OnTempSpace(string a, IInt64 b, IInt64 c, ref string d)
+        public void OnTempSpace(string bstrCurrentDir, IInt64 pi64FreeSpace, IInt64 pi64SpaceNeeded, ref string pbstrNewTempDir)
         {
             if (this.m_OnTempSpaceDelegate != null)
             {
-                // The out parameter of the delegate is bound directly to the ref parameter d, so
-                // whatever the handler assigns replaces the engine's string.
-                this.m_OnTempSpaceDelegate(a, b, c, out d);
+                // The out parameter of the delegate is bound directly to the ref parameter
+                // pbstrNewTempDir, so whatever the handler assigns replaces the engine's string.
+                this.m_OnTempSpaceDelegate(bstrCurrentDir, pi64FreeSpace, pi64SpaceNeeded, out pbstrNewTempDir);
             }
         }
-        public void OnRoboMoveCD(int a, ROBOMOVENODE b, ROBOMOVENODE c)
+        public void OnRoboMoveCD(int id, ROBOMOVENODE rmnSource, ROBOMOVENODE rmnDestination)
         {
             if (this.m_OnRoboMoveCDDelegate != null)
             {
-                this.m_OnRoboMoveCDDelegate(a, b, c);
+                this.m_OnRoboMoveCDDelegate(id, rmnSource, rmnDestination);
             }
         }
-        public void OnRoboMoveCDDone(int a)
+        public void OnRoboMoveCDDone(int id)
         {
             if (this.m_OnRoboMoveCDDoneDelegate != null)
             {
-                this.m_OnRoboMoveCDDoneDelegate(a);
+                this.m_OnRoboMoveCDDoneDelegate(id);
             }
         }
         /// <summary>
         /// The message text is input only; just the response travels back to the engine.
         /// </summary>
-        public void OnRoboMoveUserMessage(ROBOUSERMESSAGETYPE a, string b, ref ELLEMEX_RESPONSE c)
+        public void OnRoboMoveUserMessage(ROBOUSERMESSAGETYPE messageType, string bstrMessage, ref ELLEMEX_RESPONSE Response)
         {
             if (this.m_OnRoboMoveUserMessageDelegate != null)
             {
-                this.m_OnRoboMoveUserMessageDelegate(a, b, ref c);
+                this.m_OnRoboMoveUserMessageDelegate(messageType, bstrMessage, ref Response);
             }
         }
 
