@@ -303,9 +303,8 @@ Partial Public Class Form1
             Me.Refresh()
             TabLog.Refresh()
             TabProgramMain.Refresh()
-            ' A call the worker queued before the window closed runs after Form1_FormClosed:
-            ' DoEvents there would take the quit message, which Mono then drops.
-            If Not IsDisposed Then Application.DoEvents()
+            ' No DoEvents: this runs on the UI thread through Invoke, and a window closed inside
+            ' such a nested pump left Mono's Application.Run waiting for a message that never came.
 
         Catch ex As Exception
         End Try
